@@ -1,0 +1,455 @@
+Partial Public Class F_TCEnovo
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' This only enables the two archive boxes. Nothing here disables them when another option is
+    ''' chosen.
+    ''' </summary>
+    Private Sub Rb_Arquivado_CheckedChanged(sender As Object, e As EventArgs) Handles rb_Arquivado.CheckedChanged
+        If rb_Arquivado.Checked Then
+            cb_ArquivadoSecretaria.Enabled = True
+            cb_ArquivadoStEstagio.Enabled = True
+        End If
+    End Sub
+
+    Public Sub verificarTotalAnosDeEstagio()
+        ' With either date empty, the method returns before touching bt_Gravar, so the button
+        ' keeps its previous state.
+        If tb_dtInicio.Text = "" Or tb_dtTermino.Text = "" Then Exit Sub
+        Dim totalDeDias As Integer = 0
+        Dim dtI, dtT As Date
+        ' Earlier agreements count only for a student who already has a record and only when a
+        ' company CNPJ is filled in. Otherwise only the dates on the form are measured.
+        If novoUsuario = "temCadastro" And tb_CNPJ.Text <> "" Then
+            Dim iC As Integer = 1
+            Dim fC As Integer = DataGridView1.Rows.Count
+            Dim CNPJ As String = RetiraMascaraCNPJ(tb_CNPJ.Text)
+            While iC <= fC
+                Dim idTCE As Integer = DataGridView1.Rows(iC - 1).Cells(0).Value.ToString
+                ' A grid row counts only if that agreement has the same company CNPJ and its RA
+                ' equals tb_Matricula. Agreements at other companies are left out of the two-year
+                ' total.
+                If Localizar_ID_na_tabela(idTCE & " AND CNPJconcedente = '" & Replace(CNPJ, "'", "''") & "'", "RA", "tces") = tb_Matricula.Text Then
+                    dtI = Localizar_ID_na_tabela(idTCE, "DtInicio", "tces")
+                    dtT = Localizar_ID_na_tabela(idTCE, "DtTermino", "tces")
+                    ' DateDiff counts whole days and does not include the end day, so Jan 1 to Jan
+                    ' 31 adds 30.
+                    totalDeDias = totalDeDias + DateDiff(DateInterval.Day, dtI, dtT)
+                End If
+                iC = iC + 1
+            End While
+        End If
+        dtI = CDate(tb_dtInicio.Text)
+        dtT = CDate(tb_dtTermino.Text)
+        totalDeDias = totalDeDias + DateDiff(DateInterval.Day, dtI, dtT)
+        ' If Perfil is neither "admin" nor "user", Result stays Nothing. It then matches neither
+        ' No nor OK, so the save button is enabled.
+        Dim Result
+        ' 731 days is the most two years can span when one of them has a leap day (365 + 366), so
+        ' 731 is still accepted. For example, 400 earlier days plus 340 new ones makes 740 and
+        ' triggers the warning.
+        If totalDeDias > 731 Then
+            If (My.Settings.Perfil = "admin" And My.Settings.Admin_MaisQ2anos = True) Or
+                (My.Settings.Perfil = "user" And My.Settings.User_MaisQ2anos = True) Then
+                Result = MessageBox.Show("Este Termo de Compromisso de estágio possui período superior a 2 anos ou o aluno possui estágio anterior nesta mesma empresa, o qual acrescido deste supera os dois anos preconizados pelo Art. 11 da Lei 11.788/08" & vbCrLf & vbCrLf &
+                                         "APESAR DA ORIENTAÇÃO, DESEJA CONTINUAR?", My.Settings.NomeSistema_MsgBox, MessageBoxButtons.YesNo, MessageBoxIcon.Information)
+            ElseIf (My.Settings.Perfil = "admin" And My.Settings.Admin_MaisQ2anos = False) Or
+                (My.Settings.Perfil = "user" And My.Settings.User_MaisQ2anos = False) Then
+                Result = MessageBox.Show("Este Termo de Compromisso de estágio possui período superior a 2 anos ou o aluno possui estágio anterior nesta mesma empresa, o qual acrescido deste supera os dois anos preconizados pelo Art. 11 da Lei 11.788/08", My.Settings.NomeSistema_MsgBox, MessageBoxButtons.OK, MessageBoxIcon.Stop)
+            End If
+            ' OK comes only from the Stop message, so that profile can never continue. Yes from
+            ' the other profile re-enables saving.
+            If Result = DialogResult.No Or Result = DialogResult.OK Then
+                bt_Gravar.Enabled = False
+            Else
+                bt_Gravar.Enabled = True
+            End If
+        Else
+            bt_Gravar.Enabled = True
+        End If
+    End Sub
+
+    Private Sub tb_Bolsa_Leave(sender As Object, e As EventArgs) Handles tb_Bolsa.Leave
+        ' Any failure to convert the text to a number jumps to erro, which clears the field and
+        ' returns focus to it.
+        On Error GoTo erro
+        If tb_Bolsa.Text <> "" Then
+            Dim valor As Double = tb_Bolsa.Text
+            ' This uses the current culture's separators. In en-US, 1234.5 becomes "1,234.50".
+            tb_Bolsa.Text = Format(valor, "#,###,###,##0.00")
+            If verificaBolsaAuxilio(valor) = False Then
+                tb_Bolsa.Focus()
+                tb_Bolsa.SelectAll()
+            End If
+        End If
+        Exit Sub
+erro:
+        MsgBox("O valor informado não é um número válido", MsgBoxStyle.Critical, My.Settings.NomeSistema_MsgBox)
+        tb_Bolsa.Clear()
+        tb_Bolsa.Focus()
+    End Sub
+
+    Private Function verificaBolsaAuxilio(remuneracao As Double) As Boolean
+        ' Called both when leaving the stipend field and when saving, so both paths apply the same
+        ' minimum.
+        If rb_NaoObrigatorio.Checked Then
+            ' Only non-mandatory internships need a stipend, and it must be at least 50. Mandatory
+            ' ones accept any value, including 0.
+            If remuneracao < 50 Then
+                MsgBox("Conforme o Art. 12 da Lei 11.788/08 (Lei do Estágio) todo estágio do tipo 'Não Obrigatório' deve ser remunerado.", MsgBoxStyle.Critical, My.Settings.NomeSistema_MsgBox)
+                Return False
+            End If
+        End If
+        Return True
+    End Function
+
+    Private Sub Bt_limpar_Click(sender As Object, e As EventArgs) Handles bt_limpar.Click
+        limpar(True)
+    End Sub
+
+    Private Sub tb_Fone1_Leave(sender As Object, e As EventArgs) Handles tb_Fone1.Leave
+        If tb_Fone1.Text <> "" Then
+            ' A field that already starts with "(" is taken as masked, so leaving it again does
+            ' not add a second mask.
+            If Mid(tb_Fone1.Text, 1, 1) <> "(" Then
+                tb_Fone1.Text = ColocaMascaraTelefone(tb_Fone1.Text)
+            End If
+        End If
+    End Sub
+
+    Private Sub Bt_acordo_Click(sender As Object, e As EventArgs) Handles bt_acordo.Click
+        If tb_CNPJ.Text <> "" Then
+            Dim CNPJ As String
+            ' A masked CNPJ ends in "-" followed by two digits, so a "-" as the third-from-last
+            ' character marks it as masked.
+            If Mid(tb_CNPJ.Text, Len(tb_CNPJ.Text) - 2, 1) = "-" Then
+                CNPJ = RetiraMascaraCNPJ(tb_CNPJ.Text)
+            Else
+                CNPJ = tb_CNPJ.Text
+            End If
+            F_Acordo.MdiParent = F_Principal
+            ' The form is shown before the CNPJ is copied into it.
+            F_Acordo.Show()
+            F_Acordo.tb_CNPJ.Text = CNPJ
+            If rb_AgenteOutro.Checked Then
+                F_Acordo.ob_Agente.Checked = True
+            End If
+        End If
+    End Sub
+
+    Private Sub tb_Fone2_Leave(sender As Object, e As EventArgs) Handles tb_Fone2.Leave
+        If tb_Fone2.Text <> "" Then
+            If Mid(tb_Fone2.Text, 1, 1) <> "(" Then
+                tb_Fone2.Text = ColocaMascaraTelefone(tb_Fone2.Text)
+            End If
+        End If
+    End Sub
+
+    Private Sub tb_FoneSuper1_Leave(sender As Object, e As EventArgs) Handles tb_FoneSuper1.Leave
+        If tb_FoneSuper1.Text <> "" Then
+            If Mid(tb_FoneSuper1.Text, 1, 1) <> "(" Then
+                tb_FoneSuper1.Text = ColocaMascaraTelefone(tb_FoneSuper1.Text)
+            End If
+        End If
+    End Sub
+
+    Private Sub tb_FoneSuper2_Leave(sender As Object, e As EventArgs) Handles tb_FoneSuper2.Leave
+        If tb_FoneSuper2.Text <> "" Then
+            If Mid(tb_FoneSuper2.Text, 1, 1) <> "(" Then
+                tb_FoneSuper2.Text = ColocaMascaraTelefone(tb_FoneSuper2.Text)
+            End If
+        End If
+    End Sub
+
+    Private Sub Bt_Gravar_Click(sender As Object, e As EventArgs) Handles bt_Gravar.Click
+        ' UsuarioAtivo 0 is the support user, which may not save.
+        If My.Settings.UsuarioAtivo = 0 Then
+            MsgBox("Ação não permitida para o usuário de Suporte", MsgBoxStyle.Critical, My.Settings.NomeSistema_MsgBox)
+            Exit Sub
+        End If
+
+        ' And binds tighter than Or, so each "Not A And Not B" group is one condition. The
+        ' schedule is missing only when start time, end time and weekly hours are all empty.
+        If tb_Matricula.Text = "" Or
+            tb_Periodo.Text = "" Or
+            Not (rb_AgenteIES.Checked) And Not (rb_AgenteOutro.Checked) Or
+            (rb_AgenteOutro.Checked) And cb_AgenteInt.Text = "" Or
+            tb_CNPJ.Text = "" Or
+            tb_Super.Text = "" Or
+            Not (rb_Obrigatorio.Checked) And Not (rb_NaoObrigatorio.Checked) Or
+            tb_dtInicio.Text = "" Or
+            tb_dtTermino.Text = "" Or
+            cb_Companhia.Text = "" Or
+            cb_Apolice.Text = "" Or
+            Not (rb_Coordenador.Checked) And Not (rb_Aluno.Checked) And Not (rb_devolvido.Checked) And Not (rb_Arquivado.Checked) Or
+            (tb_hrInicio.Text = "" And tb_hrTermino.Text = "" And tb_Jornada.Text = "") Then
+            MsgBox("Para cadastro ou alteração de um Termo de Compromisso de Estágio é necessário informar:" & vbCrLf &
+                   "   - Tipo de estágio (obrigarório ou não obrigatório)" & vbCrLf &
+                   "   - Matrícula do aluno" & vbCrLf &
+                   "   - Período que o aluno está matriculado" & vbCrLf &
+                   "   - Se por meio de Agente de Integração ou pela IES" & vbCrLf &
+                   "   - CNPJ da empresa concedente do estágio" & vbCrLf &
+                   "   - Nome do superviso na empresa concedente" & vbCrLf &
+                   "   - Data de Início" & vbCrLf &
+                   "   - Data de Término" & vbCrLf &
+                   "   - Horário de início/fim ou jornada semanal" & vbCrLf &
+                   "   - Dados da Companhia de Seguro e Apólice" & vbCrLf &
+                   "   - Localização da documentação de estágio", MsgBoxStyle.Critical, My.Settings.NomeSistema_MsgBox)
+            Exit Sub
+        End If
+
+        ' An empty stipend counts as 0, which fails the non-mandatory check below.
+        Dim remuneracao As Double
+        If tb_Bolsa.Text <> "" Then
+            remuneracao = tb_Bolsa.Text
+        End If
+        If verificaBolsaAuxilio(remuneracao) = False Then
+            tb_Bolsa.Focus()
+            tb_Bolsa.SelectAll()
+            MsgBox("Erro na rotina 'verificaBolsaAuxilio'" & vbCrLf &
+                   "Contactar Suporte", MsgBoxStyle.Critical, My.Settings.NomeSistema_MsgBox)
+            Exit Sub
+        End If
+
+        If validarDatas() = False Then
+            MsgBox("Erro na rotina 'validarDatas'" & vbCrLf &
+                   "Contactar Suporte", MsgBoxStyle.Critical, My.Settings.NomeSistema_MsgBox)
+            Exit Sub
+        End If
+
+        ' hrTCE must be computed here, because VerificaJornadaSemanal and verificarChoqueEstagio
+        ' below both read it.
+        calculaHorasDoTCE()
+        If VerificaJornadaSemanal(hrTCE) = False Then
+            MsgBox("Erro na rotina 'VerificaJornadaSemanal(" & hrTCE & ")'" & vbCrLf &
+                   "Contactar Suporte", MsgBoxStyle.Critical, My.Settings.NomeSistema_MsgBox)
+            Exit Sub
+        End If
+
+        If verificarEstagioObrigatorio() = False Then
+            MsgBox("Erro na função 'verificarEstagioObrigatorio', é apresentado o seguinte valor como retorno: False" & vbCrLf &
+                   "Contactar Suporte", MsgBoxStyle.Critical, My.Settings.NomeSistema_MsgBox)
+            Exit Sub
+        End If
+
+
+        ' With DropDown style, a company or policy can be typed that is not in the list. Any that
+        ' is not found is created below.
+        If cb_Companhia.DropDownStyle = ComboBoxStyle.DropDown Then
+            Dim tipoV As String
+            ' Both IES branches give "emp concedente". Only an external agent gives "agente int".
+            If rb_AgenteOutro.Checked = True Then
+                tipoV = "agente int"
+            ElseIf rb_AgenteIES.Checked And rb_NaoObrigatorio.Checked Then
+                tipoV = "emp concedente"
+            ElseIf rb_AgenteIES.Checked And rb_Obrigatorio.Checked Then
+                tipoV = "emp concedente"
+            End If
+            idSeguradora = Localizar_Generico_na_tabela("id", "seguradoras", "seguradora", cb_Companhia.Text, "")
+            idApolice = Localizar_Generico_na_tabela("id", "apolices", "numApolice", cb_Apolice.Text, " AND idSeguradora = " & idSeguradora & " AND tipoVinculo = '" & tipoV & "'")
+            ' For a company not yet stored, idSeguradora was 0 when the policy was looked up
+            ' above. So the policy is not found and is created with the new insurer.
+            If idSeguradora = 0 Then
+                GravarSeguradora(idSeguradora, UCase(cb_Companhia.Text))
+                idSeguradora = Localizar_Generico_na_tabela("id", "seguradoras", "seguradora", cb_Companhia.Text, "")
+            End If
+            If idApolice = 0 Then
+                GravarApolice(idApolice, idSeguradora, cb_Apolice.Text, tipoV, "", CDate("1900-01-01"), CDate("1900-01-01"), My.Settings.UsuarioAtivo)
+            End If
+        End If
+
+        ' The student is written before the overlap check. If that check stops the save, the
+        ' student record is already stored.
+        GravarAluno(novoUsuario, tb_Matricula.Text, tb_Nome.Text, idCurso, tb_Email.Text, tb_Fone1.Text, tb_Fone2.Text)
+
+        Dim DtInicio As Date = tb_dtInicio.Text
+        Dim DtTermino As Date = tb_dtTermino.Text
+
+        ' A new student has no earlier agreements, so the overlap check is skipped.
+        If novoUsuario <> "novo" Then
+            Dim obs As Boolean = verificarChoqueEstagio(DtInicio, DtTermino)
+            If obs = False Then
+                Dim Result
+                Dim msg As String = "Não é possível realizar o registro de estágio para o(a) aluno(a) '" & tb_Matricula.Text & " - " & tb_Nome.Text & "' pois o(a) mesmo(a) já possui/possuirár um ou mais estágios vigentes na época de início deste, e a soma destes ultrapassa a quantidade máxima permitida pelo curso."
+                If (My.Settings.Perfil = "admin" And My.Settings.Admin_DoisEstágios = True) Or
+                    (My.Settings.Perfil = "user" And My.Settings.User_DoisEstagios = True) Then
+                    Result = MessageBox.Show(msg & vbCrLf & vbCrLf &
+                                             "DESEJA CONTINUAR?", My.Settings.NomeSistema_MsgBox, MessageBoxButtons.YesNo, MessageBoxIcon.Information)
+                ElseIf (My.Settings.Perfil = "admin" And My.Settings.Admin_DoisEstágios = False) Or
+                    (My.Settings.Perfil = "user" And My.Settings.User_DoisEstagios = False) Then
+                    Result = MessageBox.Show(msg & vbCrLf & vbCrLf &
+                                             "O ALUNO JÁ EXCEDEU O LIMITE DE HORAS.", My.Settings.NomeSistema_MsgBox, MessageBoxButtons.OK, MessageBoxIcon.Stop)
+                End If
+                If Result = DialogResult.No Or Result = DialogResult.OK Then
+                    Exit Sub
+                End If
+
+
+            End If
+        End If
+
+        Dim hrInicio As String
+        Dim hrInicioIntervalo As String
+        Dim hrTerminoIntervalo As String
+        Dim hrTermino As String
+        Dim CNPJagente As String
+        Dim CNPJescola As String
+        Dim Obrigatorio As Boolean
+        Dim DocTCE As Boolean
+        Dim DocAtividades As Boolean
+        Dim DocAditivo As Boolean
+        Dim DocRelatorio As Boolean
+        Dim DocAproveitamento As Boolean
+        Dim Chegando As String
+        Dim Saindo As String
+
+        ' Times are stored with seconds, so "08:30" becomes "08:30:00". An empty field becomes
+        ' "00:00:00".
+        If tb_hrInicio.Text <> "" Then
+            hrInicio = tb_hrInicio.Text & ":00"
+        Else
+            hrInicio = "00:00:00"
+        End If
+
+        If tb_hrIntervalInicio.Text <> "" Then
+            hrInicioIntervalo = tb_hrIntervalInicio.Text & ":00"
+        Else
+            hrInicioIntervalo = "00:00:00"
+        End If
+
+        If tb_hrIntervalTermino.Text <> "" Then
+            hrTerminoIntervalo = tb_hrIntervalTermino.Text & ":00"
+        Else
+            hrTerminoIntervalo = "00:00:00"
+        End If
+
+        If tb_hrTermino.Text <> "" Then
+            hrTermino = tb_hrTermino.Text & ":00"
+        Else
+            hrTermino = "00:00:00"
+        End If
+
+        If rb_AgenteIES.Checked = True Then
+            CNPJagente = "00000000000000"
+        Else
+            CNPJagente = Localizar_Generico_na_tabela("CNPJ_AgenteInt", "agentes", "AgenteInt", cb_AgenteInt.Text, "")
+        End If
+
+        CNPJescola = RetiraMascaraCNPJ(tb_CNPJ.Text)
+
+        If rb_Obrigatorio.Checked = True Then
+            ' These Boolean variables take 1 as True and 0 as False.
+            Obrigatorio = 1
+        Else
+            Obrigatorio = 0
+        End If
+
+        If cb_TCE.Checked = True Then
+            DocTCE = 1
+        Else
+            DocTCE = 0
+        End If
+
+        If cb_PlanAtividades.Checked = True Then
+            DocAtividades = 1
+        Else
+            DocAtividades = 0
+        End If
+
+        If cb_Aditivo.Checked = True Then
+            DocAditivo = 1
+        Else
+            DocAditivo = 0
+        End If
+
+        If cb_Relatorio.Checked = True Then
+            DocRelatorio = 1
+        Else
+            DocRelatorio = 0
+        End If
+
+        If cb_Aproveitamento.Checked = True Then
+            DocAproveitamento = 1
+        Else
+            DocAproveitamento = 0
+        End If
+
+        If rb_Coordenador.Checked = True Then
+            Chegando = "coordenacao"
+        ElseIf rb_Aluno.Checked = True Then
+            Chegando = "aluno"
+        ElseIf rb_devolvido.Checked = True Then
+            Chegando = "devolvido"
+        ElseIf rb_Arquivado.Checked = True Then
+            Chegando = "IES"
+        End If
+
+        ' If both boxes are checked, "sala estagio" wins over "secretaria".
+        If cb_ArquivadoStEstagio.Checked = True Then
+            Saindo = "sala estagio"
+        ElseIf cb_ArquivadoSecretaria.Checked = True Then
+            Saindo = "secretaria"
+        Else
+            Saindo = ""
+        End If
+
+
+        Dim CodTCE As Integer = lb_idTCE.Text
+        Dim idAluno As Integer = tb_Periodo.Text
+
+        Dim Bolsa As Double
+        If tb_Bolsa.Text = "" Then
+            Bolsa = 0
+        Else
+            Bolsa = tb_Bolsa.Text
+        End If
+
+        Dim Resultado As String = GravarTCE(CodTCE, tb_Matricula.Text, idAluno, CNPJagente, CNPJescola, tb_Super.Text, tb_Conselho.Text, tb_FoneSuper1.Text, tb_FoneSuper2.Text, Obrigatorio, DtInicio, DtTermino, hrInicio, hrInicioIntervalo, hrTerminoIntervalo, hrTermino, hrTCE, Bolsa, idApolice, DocTCE, DocAtividades, DocAditivo, DocRelatorio, DocAproveitamento, Chegando, Saindo, My.Settings.UsuarioAtivo)
+        ' Only "gravado" and "alterado" mean success. Any other text is shown to the user as the
+        ' error.
+        If Resultado = "gravado" Then
+            MsgBox("Termo de Compromisso de Estágio cadastrado com sucesso!", MsgBoxStyle.Information, My.Settings.NomeSistema_MsgBox)
+        ElseIf Resultado = "alterado" Then
+            MsgBox("Termo de Compromisso de Estágio alterado com sucesso!", MsgBoxStyle.Information, My.Settings.NomeSistema_MsgBox)
+        Else
+            MsgBox("Erro na função 'GravarTCE', é apresentado o seguinte valor como retorno: " & Resultado & vbCrLf &
+                   "Contactar Suporte", MsgBoxStyle.Critical, My.Settings.NomeSistema_MsgBox)
+            Exit Sub
+        End If
+        ' The form is cleared only after a successful save. On any earlier exit the entries stay
+        ' for correction.
+        limpar(True)
+    End Sub
+
+    Public Function verificarChoqueEstagio(DataInicio, DataFim) As Boolean
+        Dim i As Integer = 1
+        Dim f As Integer = DataGridView1.Rows.Count
+        While i <= f
+            Dim idTCE As Integer = DataGridView1.Rows(i - 1).Cells(0).Value.ToString
+            ' An earlier agreement counts as overlapping only when its stored end date, cut to its
+            ' first 10 characters, is later than the new start date.
+            If DataInicio < Mid(Localizar_Generico_na_tabela("DtTermino", "tces", "ID", idTCE, ""), 1, 10) Then
+                Dim jornadaMaxima As Integer
+                ' The limit depends on the internship type. It is read from the course's jorObrig
+                ' or jorNaoObrig column.
+                If rb_Obrigatorio.Checked Then
+                    jornadaMaxima = Localizar_ID_na_tabela(idCurso, "jorObrig", "cursos")
+                ElseIf rb_NaoObrigatorio.Checked Then
+                    jornadaMaxima = Localizar_ID_na_tabela(idCurso, "jorNaoObrig", "cursos")
+                End If
+                ' A course with no maximum stored (zero) is held to 30 hours a week.
+                If jornadaMaxima = 0 Then jornadaMaxima = 30
+                ' The total restarts at zero for each row, so each overlapping agreement is tested
+                ' on its own against the limit. For example, 20 stored hours plus an hrTCE of 15
+                ' makes 35, which is over 30 and returns False.
+                Dim horasEstagiario As Integer = 0
+                horasEstagiario = horasEstagiario + Localizar_Generico_na_tabela("JornSemanal", "tces", "ID", idTCE, "")
+                horasEstagiario = horasEstagiario + hrTCE
+                If horasEstagiario > jornadaMaxima Then Return False
+            End If
+            i = i + 1
+        End While
+        Return True
+    End Function
+
+End Class

@@ -254,4 +254,14 @@ erroNumero:
             End If
         End If
     End Sub
+    ' PLACEHOLDER (build only)
+    Function verificarTotalHorasDeEstagio() As Boolean
+        Return True
+    End Function
+    Function verificarTotalAnosDeEstagio() As Boolean
+        Return True
+    End Function
+    Private Function VerificaJornadaSemanal(horas As Integer) As Boolean
+        Return True
+    End Function
 End Class

@@ -452,4 +452,14 @@ erro:
         Return True
     End Function
 
+    ' PLACEHOLDER (build only)
+    Private Function validarDatas() As Boolean
+        Return True
+    End Function
+    Private Sub calculaHorasDoTCE()
+    End Sub
+    Private Function VerificaJornadaSemanal(horas As Integer) As Boolean
+        Return True
+    End Function
+
 End Class

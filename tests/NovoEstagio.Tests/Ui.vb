@@ -1,0 +1,220 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Threading
+Imports MySql.Data.MySqlClient
+
+''' <summary>
+''' Runs the program's forms for the tests: one UI thread (My.Forms keeps its default instances per
+''' thread), the message boxes answered and recorded, and a fresh database and settings per test.
+''' </summary>
+Friend Module Ui
+
+    ''' <summary>The program's default form instances (My.Forms) of the UI thread.</summary>
+    Public ReadOnly Property Telas As Global.NovoEstagio.My.MyProject.MyForms
+        Get
+            Return Global.NovoEstagio.My.MyProject.Forms
+        End Get
+    End Property
+
+    ''' <summary>The program's settings (My.Settings).</summary>
+    Public ReadOnly Property Config As Global.NovoEstagio.My.MySettings
+        Get
+            Return Global.NovoEstagio.My.MySettings.Default
+        End Get
+    End Property
+
+
+    Private uiThread As Thread
+    Private bomba As Control
+    Private ReadOnly pronto As New ManualResetEventSlim(False)
+    Private WithEvents relogio As System.Windows.Forms.Timer
+
+    ''' <summary>The texts of the message boxes answered since the last Limpar.</summary>
+    Public ReadOnly Mensagens As New List(Of String)
+    ''' <summary>Answers for the next message boxes; with none queued, Yes or OK.</summary>
+    Public ReadOnly Respostas As New Queue(Of DialogResult)
+
+    Public ReadOnly Property Raiz As String
+        Get
+            Dim d As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+            While Not File.Exists(Path.Combine(d.FullName, "db", "schema.sql"))
+                d = d.Parent
+            End While
+            Return d.FullName
+        End Get
+    End Property
+
+    ''' <summary>Runs the action on the UI thread and waits for it; its exception is rethrown.</summary>
+    Public Sub Run(acao As Action)
+        Iniciar()
+        Dim erro As Exception = Nothing
+        bomba.Invoke(New Action(Sub()
+                                    Try
+                                        acao()
+                                    Catch ex As Exception
+                                        erro = ex
+                                    End Try
+                                End Sub))
+        If erro IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(erro).Throw()
+    End Sub
+
+    Public Function Run(Of T)(f As Func(Of T)) As T
+        Dim r As T
+        Run(Sub() r = f())
+        Return r
+    End Function
+
+    Private Sub Iniciar()
+        If uiThread IsNot Nothing Then Return
+        Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
+        uiThread = New Thread(Sub()
+                                  Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
+                                  Thread.CurrentThread.CurrentUICulture = New Globalization.CultureInfo("pt-BR")
+                                  bomba = New Control()
+                                  bomba.CreateControl()
+                                  Dim h = bomba.Handle
+                                  relogio = New System.Windows.Forms.Timer With {.Interval = 50}
+                                  relogio.Start()
+                                  pronto.Set()
+                                  Application.Run()
+                              End Sub)
+        uiThread.SetApartmentState(ApartmentState.STA)
+        uiThread.IsBackground = True
+        uiThread.Start()
+        pronto.Wait()
+    End Sub
+
+    ''' <summary>Answers each message box the program opens, and records its text.</summary>
+    Private Sub Relogio_Tick(sender As Object, e As EventArgs) Handles relogio.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+                Dim texto = CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+                Dim botoes = CType(f.GetType().GetField("msgbox_buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), MessageBoxButtons)
+                Mensagens.Add(texto)
+                Dim resposta As DialogResult
+                If Respostas.Count > 0 Then
+                    resposta = Respostas.Dequeue()
+                ElseIf botoes = MessageBoxButtons.YesNo OrElse botoes = MessageBoxButtons.YesNoCancel Then
+                    resposta = DialogResult.Yes
+                Else
+                    resposta = DialogResult.OK
+                End If
+                f.DialogResult = resposta
+            End If
+        Next
+    End Sub
+
+    ''' <summary>The connection the tests use: the program's own, moved to NOVOESTAGIO_DB_PORT if set.</summary>
+    Private Sub Conexao()
+        Dim porta = Environment.GetEnvironmentVariable("NOVOESTAGIO_DB_PORT")
+        If Not String.IsNullOrEmpty(porta) Then
+            Config.conexao2 = Config.conexao2.Replace("port=3306", "port=" & porta)
+        End If
+    End Sub
+
+    ''' <summary>Closes every form, drops the default instances, resets the settings and the database.</summary>
+    Public Sub Limpar()
+        Run(Sub()
+                For i = Application.OpenForms.Count - 1 To 0 Step -1
+                    Application.OpenForms(i).Dispose()
+                Next
+                Dim forms = Telas
+                For Each p In forms.GetType().GetProperties()
+                    If GetType(Form).IsAssignableFrom(p.PropertyType) AndAlso p.CanWrite Then p.SetValue(forms, Nothing)
+                Next
+                Config.Reset()
+                Conexao()
+                MySqlConnection.ClearAllPools()
+                M_Conectar.fechar()
+            End Sub)
+        BancoNovo()
+        Mensagens.Clear()
+        Respostas.Clear()
+    End Sub
+
+    ''' <summary>Recreates the database from db/schema.sql through the server's socket.</summary>
+    Public Sub BancoNovo()
+        Dim dados = If(Environment.GetEnvironmentVariable("NOVOESTAGIO_DATA"), Path.Combine(Raiz, ".data"))
+        Dim sock = Path.Combine(Path.GetFullPath(dados), "mariadb.sock")
+        Dim script = "DROP DATABASE IF EXISTS renvero_SetorEstagioCALRIRIO;" & vbLf & File.ReadAllText(Path.Combine(Raiz, "db", "schema.sql"))
+        Dim psi As New ProcessStartInfo("mariadb", "--socket=" & sock & " -uroot") With {
+            .UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardError = True}
+        Using p = Process.Start(psi)
+            p.StandardInput.Write(script)
+            p.StandardInput.Close()
+            Dim erro = p.StandardError.ReadToEnd()
+            p.WaitForExit()
+            If p.ExitCode <> 0 Then Throw New Exception("schema.sql: " & erro)
+        End Using
+    End Sub
+
+    ''' <summary>Runs SQL on the program's database and gives the first column of the first row.</summary>
+    Public Function Sql(comando As String) As Object
+        Using c As New MySqlConnection(Config.conexao2)
+            c.Open()
+            Return New MySqlCommand(comando, c).ExecuteScalar()
+        End Using
+    End Function
+
+    ''' <summary>Starts the program's main form, as My.Application does, with the login inside it.</summary>
+    Public Sub AbrirPrograma()
+        Run(Sub()
+                Telas.F_Principal.Show()
+                Application.DoEvents()
+            End Sub)
+    End Sub
+
+    ''' <summary>Types a user and password into F_Login and presses Enter.</summary>
+    Public Sub Login(usuario As String, senha As String)
+        Run(Sub()
+                Telas.F_Login.tb_user.Text = usuario
+                Telas.F_Login.tb_senha.Text = senha
+                Tecla(Telas.F_Login, Keys.Enter)
+                Application.DoEvents()
+            End Sub)
+    End Sub
+
+    ''' <summary>Saves a user through the program's GravarUsuario and logs it in.</summary>
+    Public Sub Entrar(Optional perfil As String = "admin", Optional usuario As String = "ana", Optional senha As String = "s3nha")
+        AbrirPrograma()
+        If perfil = "suporte" Then
+            Login("Admin", SenhaSuporte())
+        Else
+            Run(Sub() GravarUsuario(0, usuario, senha, perfil, True))
+            Login(usuario, senha)
+        End If
+    End Sub
+
+    ''' <summary>The support password that ConferirSenha accepts at this hour (digits 3 and 4 chosen as 1 and 2).</summary>
+    Public Function SenhaSuporte() As String
+        For tentativa = 1 To 3
+            Dim agora = Now
+            Dim s1 = CInt(Format(agora, "HH").Substring(0, 1)) + CInt(Format(agora, "dd").Substring(1, 1))
+            Dim s2 = CInt(Format(agora, "dd").Substring(0, 1)) + CInt(Format(agora, "HH").Substring(1, 1))
+            Dim m1 = CInt(Left(CStr(CInt((s1 * 10) / 2)), 2))
+            Dim m2 = CInt(Right(CStr(s2 * 1), 2))
+            Dim senha = String.Format("{0:D2}", s1).Substring(1, 1) & String.Format("{0:D2}", s2).Substring(0, 1) & "12" &
+                        String.Format("{0:D2}", m1).Substring(0, 1) & String.Format("{0:D2}", m2).Substring(1, 1)
+            If ConferirSenha("Admin", senha) = "perfil Suporte" Then Return senha
+        Next
+        Throw New Exception("no support password")
+    End Function
+
+    ''' <summary>Raises a key press on a form or control, as the keyboard would.</summary>
+    Public Sub Tecla(alvo As Control, tecla As Keys)
+        Dim m = GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance)
+        m.Invoke(alvo, {New KeyEventArgs(tecla)})
+    End Sub
+
+    ''' <summary>Raises a focus event (Enter, Leave, LostFocus, ...) on a control.</summary>
+    Public Sub Evento(alvo As Control, nome As String)
+        Dim m = GetType(Control).GetMethod("On" & nome, BindingFlags.NonPublic Or BindingFlags.Instance)
+        m.Invoke(alvo, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Whether a message box with this text was answered since the last Limpar.</summary>
+    Public Function Disse(trecho As String) As Boolean
+        Return Mensagens.Any(Function(m) m.Contains(trecho))
+    End Function
+
+End Module

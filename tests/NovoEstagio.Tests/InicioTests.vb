@@ -24,3 +24,31 @@ Public Class InicioTests
     End Sub
 
 End Class
+Public Class LoginTests
+    Implements IDisposable
+
+    Public Sub New()
+        Limpar()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Limpar()
+    End Sub
+
+    <Fact>
+    Public Sub Login_AdminVeAdministracao()
+        Entrar("admin", "ana", "s3nha")
+        Run(Sub()
+                Assert.True(Mensagens.Count = 0, String.Join("|", Mensagens))
+                Assert.False(Telas.F_Login.Visible)
+                Assert.True(Telas.F_Principal.Menu_Administracao.Visible)
+                Assert.Contains("ANA", Telas.F_Principal.Rodape_User.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Login_SuporteVeSuporte()
+        Entrar("suporte")
+        Run(Sub() Assert.True(Telas.F_Principal.Menu_Suporte.Visible))
+    End Sub
+End Class

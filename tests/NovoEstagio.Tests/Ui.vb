@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Xml.Linq
 Imports System.Reflection
 Imports System.Threading
 Imports MySql.Data.MySqlClient
@@ -104,12 +105,13 @@ Friend Module Ui
         Next
     End Sub
 
-    ''' <summary>The connection the tests use: the program's own, moved to NOVOESTAGIO_DB_PORT if set.</summary>
+    ''' <summary>The program's connection (conexao2 of src/App.config), moved to NOVOESTAGIO_DB_PORT if set.</summary>
     Private Sub Conexao()
+        Dim cfg = XDocument.Load(Path.Combine(Raiz, "src", "App.config"))
+        Dim texto = cfg.Descendants("setting").First(Function(s) s.Attribute("name").Value = "conexao2").Element("value").Value
         Dim porta = Environment.GetEnvironmentVariable("NOVOESTAGIO_DB_PORT")
-        If Not String.IsNullOrEmpty(porta) Then
-            Config.conexao2 = Config.conexao2.Replace("port=3306", "port=" & porta)
-        End If
+        If Not String.IsNullOrEmpty(porta) Then texto = texto.Replace("port=3306", "port=" & porta)
+        Config.conexao2 = texto
     End Sub
 
     ''' <summary>Closes every form, drops the default instances, resets the settings and the database.</summary>
@@ -189,12 +191,13 @@ Friend Module Ui
     Public Function SenhaSuporte() As String
         For tentativa = 1 To 3
             Dim agora = Now
-            Dim s1 = CInt(Format(agora, "HH").Substring(0, 1)) + CInt(Format(agora, "dd").Substring(1, 1))
-            Dim s2 = CInt(Format(agora, "dd").Substring(0, 1)) + CInt(Format(agora, "HH").Substring(1, 1))
-            Dim m1 = CInt(Left(CStr(CInt((s1 * 10) / 2)), 2))
+            Dim hh = Format(agora, "HH"), dd = Format(agora, "dd")
+            Dim s1 = CInt(hh.Substring(0, 1) & dd.Substring(1, 1))
+            Dim s2 = CInt(dd.Substring(0, 1) & hh.Substring(1, 1))
+            Dim m1 = CInt(Left(CStr((s1 * 10) / 2), 2))
             Dim m2 = CInt(Right(CStr(s2 * 1), 2))
-            Dim senha = String.Format("{0:D2}", s1).Substring(1, 1) & String.Format("{0:D2}", s2).Substring(0, 1) & "12" &
-                        String.Format("{0:D2}", m1).Substring(0, 1) & String.Format("{0:D2}", m2).Substring(1, 1)
+            Dim senha = Format(s1, "00").Substring(1, 1) & Format(s2, "00").Substring(0, 1) & "12" &
+                        Format(m1, "00").Substring(0, 1) & Format(m2, "00").Substring(1, 1)
             If ConferirSenha("Admin", senha) = "perfil Suporte" Then Return senha
         Next
         Throw New Exception("no support password")

@@ -62,17 +62,13 @@ Public Class F_Atendimento
         bt_Gravar.BackgroundImage = My.Resources.botao_gravar
     End Sub
 
-    Private Sub tb_Matricula_Enter(sender As Object, e As EventArgs) Handles tb_Matricula.Enter
-        limparAluno()
-    End Sub
-
     Private Sub tb_Matricula_LostFocus(sender As Object, e As EventArgs) Handles tb_Matricula.LostFocus
         CarregarAluno()
     End Sub
 
     ''' <summary>
     ''' A student already in alunos fills name, course, e-mail and phones; otherwise the student is
-    ''' new and is saved with the visit.
+    ''' new and is saved with the visit, and the data of a student loaded before is cleared.
     ''' </summary>
     Sub CarregarAluno()
         If tb_Matricula.Text = "" Then Exit Sub
@@ -83,8 +79,8 @@ Public Class F_Atendimento
             tb_Fone1.Text = Localizar_Generico_na_tabela("fone1", "alunos", "RA", tb_Matricula.Text, "")
             tb_Fone2.Text = Localizar_Generico_na_tabela("fone2", "alunos", "RA", tb_Matricula.Text, "")
             novoUsuario = "temCadastro"
-        Else
-            novoUsuario = "novo"
+        ElseIf novoUsuario = "temCadastro" Then
+            limparAluno()
         End If
     End Sub
 

@@ -48,4 +48,49 @@ Public Class ConfigTests
         Assert.Equal("s3nha", Sql("SELECT senha FROM usuarios WHERE usuario = 'ana'"))
     End Sub
 
+    <Fact>
+    Public Sub Conexao_GravaServidorELicencaJuntos()
+        Entrar("suporte")
+        Dim servidor = "server=10.0.0.9;database=x"
+        Run(Sub()
+                Telas.F_Principal.MenuSuporte_ConfigConexao.PerformClick()
+                Dim f = Telas.F_Conexao
+                Assert.Equal(Config.conexao2, f.tb_enderecoServidor.Text)
+                Evento(f.lb_enderecoServidor, "Click")
+                f.tb_enderecoServidor.Text = servidor
+                f.bt_Gravar.PerformClick()
+                Assert.True(Mensagens.Count = 0 AndAlso Config.conexao2 <> servidor, "gravou sem licença")
+                f.tb_licenca.Text = "LIC-9"
+                f.bt_Gravar.PerformClick()
+                Config.Reload()
+                Assert.True(Disse("Endereço do Servidor alterado com sucesso!"))
+                Assert.Equal(servidor, Config.conexao2)
+                Assert.Equal("LIC-9", Config.licencaUso)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Configs_Sonda()
+        Entrar("suporte")
+        Run(Sub()
+                Config.MatriculaMaxCaract = 7
+                Telas.F_Principal.MenuSuporte_ConfigTelas.PerformClick()
+                Application.DoEvents()
+                Assert.Equal("7", Telas.F_Configs.tb_MatricMaxCaract.Text)
+                Assert.True(Telas.F_Configs.cb_AC.Checked)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Config_Sonda()
+        Entrar("admin")
+        Run(Sub()
+                Telas.F_Principal.Menu_Configuracoes.PerformClick()
+                Assert.True(Telas.F_Config.ob_naoAlterarApolice.Checked)
+                Telas.F_Config.ob_simAterarApolice.PerformClick()
+                Assert.True(Telas.F_Config.ob_simAterarApolice.Checked)
+                Assert.True(Config.alterarApolices)
+            End Sub)
+    End Sub
+
 End Class

@@ -99,11 +99,11 @@ Public Class F_Config
     Private Sub Cb_duploTCEAdmin_CheckedChanged(sender As Object, e As EventArgs) Handles cb_duploTCEAdmin.CheckedChanged
         If cb_duploTCEAdmin.Checked = True Then
             My.Settings.Admin_DoisEstágios = True
-            ' The column name, accent included, must match the licencas column exactly.
-            AtualizarTabela("Admin_DoisEstágios", True)
+            ' The licencas column is Admin_DoisEstagios (as F_Principal reads it), without the accent.
+            AtualizarTabela("Admin_DoisEstagios", True)
         Else
             My.Settings.Admin_DoisEstágios = False
-            AtualizarTabela("Admin_DoisEstágios", False)
+            AtualizarTabela("Admin_DoisEstagios", False)
         End If
         My.Settings.Save()
     End Sub

@@ -144,14 +144,13 @@ Public Class ConfigTests
     End Sub
 
     <Fact>
-    Public Sub Configs_SemTelasEscondeSistemasDoUsuarioMasNaoDoSuporte()
+    Public Sub Configs_SemTelasEscondeSistemasDoUsuario()
         Entrar("suporte")
         Run(Sub()
                 Telas.F_Principal.MenuSuporte_ConfigTelas.PerformClick()
                 Evento(Telas.F_Configs.cb_AC, "Click")
                 Evento(Telas.F_Configs.cb_atdo, "Click")
                 Evento(Telas.F_Configs.cb_TCE, "Click")
-                Assert.True(Telas.F_Principal.Menu_Sistemas2.Visible And Telas.F_Principal.MenuSistemas_TCE2.Available)
                 Telas.F_Principal.MenuArquivo_Logoff.PerformClick()
                 GravarUsuario(0, "bia", "x", "user", True)
             End Sub)

@@ -1,3 +1,6 @@
+Imports System.IO
+Imports System.Threading
+
 Public Class InicioTests
     Implements IDisposable
 
@@ -10,7 +13,7 @@ Public Class InicioTests
     End Sub
 
     <Fact>
-    Public Sub Inicio_AbreMaximizadoComLoginERodape()
+    Public Sub Inicio_AbreComLoginERodape()
         AbrirPrograma()
         Run(Sub()
                 Assert.True(Telas.F_Login.Visible)
@@ -23,32 +26,163 @@ Public Class InicioTests
             End Sub)
     End Sub
 
-End Class
-Public Class LoginTests
-    Implements IDisposable
-
-    Public Sub New()
-        Limpar()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Limpar()
-    End Sub
-
     <Fact>
-    Public Sub Login_AdminVeAdministracao()
-        Entrar("admin", "ana", "s3nha")
+    Public Sub Inicio_ComChaveDeLicencaERecusado()
+        Run(Sub() Config.licencaUso = "CHAVE")
+        Try
+            AbrirPrograma()
+        Catch ex As Exception
+        End Try
         Run(Sub()
-                Assert.True(Mensagens.Count = 0, String.Join("|", Mensagens))
+                Assert.True(False, String.Join("|", Mensagens) & Telas.F_Login.Visible & Telas.F_Principal.Visible)
                 Assert.False(Telas.F_Login.Visible)
-                Assert.True(Telas.F_Principal.Menu_Administracao.Visible)
-                Assert.Contains("ANA", Telas.F_Principal.Rodape_User.Text)
+                Assert.False(Telas.F_Principal.Menu_Arquivo.Enabled)
             End Sub)
     End Sub
 
     <Fact>
-    Public Sub Login_SuporteVeSuporte()
-        Entrar("suporte")
-        Run(Sub() Assert.True(Telas.F_Principal.Menu_Suporte.Visible))
+    Public Sub Login_CadaPerfilGanhaSeusMenus()
+        Entrar("user", "bia", "1")
+        Run(Sub()
+                Assert.Empty(Mensagens)
+                Assert.False(Telas.F_Login.Visible)
+                Assert.True(Telas.F_Principal.Menu_Arquivo.Enabled)
+                Assert.True(Telas.F_Principal.Menu_Sistemas2.Visible)
+                Assert.False(Telas.F_Principal.Menu_Administracao.Visible)
+                Assert.Equal("Sistema em uso por: BIA", Telas.F_Principal.Rodape_User.Text)
+                Assert.Equal("0001", Telas.F_Principal.Rodape_ID_Usuario.Text)
+                Telas.F_Principal.MenuArquivo_Logoff.PerformClick()
+            End Sub)
+        Run(Sub() GravarUsuario(0, "caio", "2", "coord", True))
+        Login("caio", "2")
+        Run(Sub()
+                Assert.False(Telas.F_Principal.Menu_Sistemas2.Visible)
+                Assert.False(Telas.F_Principal.Menu_Administracao.Visible)
+                Telas.F_Principal.MenuArquivo_Logoff.PerformClick()
+            End Sub)
+        Run(Sub() GravarUsuario(0, "ana", "3", "admin", True))
+        Login("ana", "3")
+        Run(Sub()
+                Assert.True(Telas.F_Principal.Menu_Administracao.Visible)
+                Assert.True(Telas.F_Principal.Menu_Configuracoes.Visible)
+                Assert.False(Telas.F_Principal.Menu_Suporte.Visible)
+                Telas.F_Principal.MenuArquivo_Logoff.PerformClick()
+            End Sub)
+        Login("Admin", SenhaSuporte())
+        Run(Sub()
+                Assert.True(Telas.F_Principal.Menu_Suporte.Visible)
+                Assert.Equal("Sistema em uso por: SUPORTE TÉCNICO", Telas.F_Principal.Rodape_User.Text)
+            End Sub)
+        Assert.Empty(Mensagens)
     End Sub
+
+    <Fact>
+    Public Sub Login_RecusaSenhaErradaECampoVazio()
+        AbrirPrograma()
+        Run(Sub() GravarUsuario(0, "bia", "certa", "user", True))
+        Login("bia", "errada")
+        Assert.True(Disse("Não foi encontrada correspondência entre o login e senha informada"), String.Join("|", Mensagens))
+        Login("bia", "")
+        Assert.True(Disse("usuário e senha estejam preenchidos"), String.Join("|", Mensagens))
+        Run(Sub()
+                Assert.True(Telas.F_Login.Visible)
+                Assert.Equal("", Telas.F_Login.tb_senha.Text)
+                Atalho(Telas.F_Login, Keys.Control Or Keys.Alt Or Keys.Shift Or Keys.C)
+            End Sub)
+        Assert.True(Disse("database=renvero_SetorEstagioCALRIRIO"), String.Join("|", Mensagens))
+    End Sub
+
+    <Fact>
+    Public Sub Logoff_FechaAsTelasEVoltaAoLogin()
+        Entrar("admin")
+        Run(Sub()
+                Telas.F_Principal.MenuAdmin_Cursos.PerformClick()
+                Telas.F_Principal.Menu_Sobre.PerformClick()
+                Telas.F_Principal.MenuArquivo_Logoff.PerformClick()
+                Assert.False(Application.OpenForms.OfType(Of F_Cursos).Any())
+                Assert.False(Application.OpenForms.OfType(Of F_Sobre).Any())
+                Assert.True(Telas.F_Login.Visible)
+                Assert.False(Telas.F_Principal.Menu_Arquivo.Enabled)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Sobre_MostraNomeVersaoEFigura()
+        Entrar("user")
+        Run(Sub()
+                Telas.F_Principal.Menu_Sobre.PerformClick()
+                Dim sobre = Telas.F_Sobre
+                Assert.True(sobre.Visible)
+                Assert.Equal(Config.NomeSistema_MsgBox, sobre.lb_Nome.Text)
+                Assert.Equal(Telas.F_Principal.Rodape_Versao.Text, sobre.lb_Versao.Text)
+                Assert.NotNull(sobre.pb_Sobre.Image)
+                sobre.bt_Sair.PerformClick()
+                Assert.False(Application.OpenForms.OfType(Of F_Sobre).Any())
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ComandoSql_MostraLinhasOuErro()
+        Entrar("suporte")
+        Run(Sub()
+                GravarUsuario(0, "bia", "1", "user", True)
+                Telas.F_Principal.MenuSuporte_ComandoSQL.PerformClick()
+                Dim f = Telas.F_SQL
+                f.tb_Comando.Text = "SELECT usuario, permissao FROM usuarios"
+                f.bt_Executar.PerformClick()
+                Assert.Equal(1, f.DataGridView1.Rows.Count)
+                Assert.Equal("bia", f.DataGridView1.Rows(0).Cells(0).Value)
+                f.tb_Comando.Text = "SELECT nada FROM tabela_que_nao_existe"
+                f.bt_Executar.PerformClick()
+                Assert.True(Disse("tabela_que_nao_existe"))
+                f.bt_Sair.PerformClick()
+                Assert.False(Application.OpenForms.OfType(Of F_SQL).Any())
+            End Sub)
+    End Sub
+
+    ''' <summary>Arquivo → Sair ends the program: run as its users run it, in its own process.</summary>
+    <Fact>
+    Public Sub Sair_EncerraOPrograma()
+        Dim exe = Path.Combine(Raiz, "src", "bin", "Debug", "net48", "NovoEstagio.exe")
+        Dim casa = Path.Combine(Path.GetTempPath(), "novoestagio-sair-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(casa)
+        Dim psi As New ProcessStartInfo("mono", """" & exe & """") With {
+            .UseShellExecute = False, .WorkingDirectory = Path.GetDirectoryName(exe),
+            .RedirectStandardOutput = True, .RedirectStandardError = True}
+        psi.EnvironmentVariables("HOME") = casa
+        psi.EnvironmentVariables("LANG") = "pt_BR.UTF-8"
+        Using p = Process.Start(psi)
+            Try
+                Dim janela = Xdotool("search --sync --name ""Setor de Est""").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)(0)
+                Thread.Sleep(1500)
+                Xdotool("windowfocus --sync " & janela)
+                Xdotool("mousemove --window " & janela & " 40 15 click 1")
+                Xdotool("mousemove --window " & janela & " 60 90 click 1")
+                Assert.False(p.WaitForExit(1500), "Arquivo is off before login")
+                Xdotool("windowfocus --sync " & janela)
+                Xdotool("type --delay 30 Admin")
+                Xdotool("key Tab")
+                Xdotool("type --delay 30 " & SenhaSuporte())
+                Xdotool("key Return")
+                Thread.Sleep(1500)
+                Xdotool("mousemove --window " & janela & " 40 15 click 1")
+                Thread.Sleep(500)
+                Xdotool("mousemove --window " & janela & " 60 90 click 1")
+                Assert.True(p.WaitForExit(15000))
+                Assert.Equal(0, p.ExitCode)
+            Finally
+                If Not p.HasExited Then p.Kill()
+            End Try
+        End Using
+    End Sub
+
+    Private Function Xdotool(argumentos As String) As String
+        Dim psi As New ProcessStartInfo("xdotool", argumentos) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Using p = Process.Start(psi)
+            Dim saida = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            Return saida
+        End Using
+    End Function
+
 End Class

@@ -32,6 +32,8 @@ Friend Module Ui
 
     ''' <summary>The texts of the message boxes answered since the last Limpar.</summary>
     Public ReadOnly Mensagens As New List(Of String)
+    ''' <summary>Exceptions that reached the UI thread's message loop (else a modal dialog would wait).</summary>
+    Private ReadOnly erros As New List(Of Exception)
     ''' <summary>Answers for the next message boxes; with none queued, Yes or OK.</summary>
     Public ReadOnly Respostas As New Queue(Of DialogResult)
 
@@ -56,6 +58,8 @@ Friend Module Ui
                                         erro = ex
                                     End Try
                                 End Sub))
+        If erro Is Nothing AndAlso erros.Count > 0 Then erro = erros(0)
+        erros.Clear()
         If erro IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(erro).Throw()
     End Sub
 
@@ -74,6 +78,7 @@ Friend Module Ui
                                   bomba = New Control()
                                   bomba.CreateControl()
                                   Dim h = bomba.Handle
+                                  AddHandler Application.ThreadException, Sub(s, e) erros.Add(e.Exception)
                                   relogio = New System.Windows.Forms.Timer With {.Interval = 50}
                                   relogio.Start()
                                   pronto.Set()
@@ -109,8 +114,8 @@ Friend Module Ui
     Private Sub Conexao()
         Dim cfg = XDocument.Load(Path.Combine(Raiz, "src", "App.config"))
         Dim texto = cfg.Descendants("setting").First(Function(s) s.Attribute("name").Value = "conexao2").Element("value").Value
-        Dim porta = Environment.GetEnvironmentVariable("NOVOESTAGIO_DB_PORT")
-        If Not String.IsNullOrEmpty(porta) Then texto = texto.Replace("port=3306", "port=" & porta)
+        Dim porta = If(Environment.GetEnvironmentVariable("NOVOESTAGIO_DB_PORT"), "3306")
+        texto = texto.Replace("port=3306", "port=" & porta)
         Config.conexao2 = texto
     End Sub
 
@@ -207,6 +212,13 @@ Friend Module Ui
     Public Sub Tecla(alvo As Control, tecla As Keys)
         Dim m = GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance)
         m.Invoke(alvo, {New KeyEventArgs(tecla)})
+    End Sub
+
+    ''' <summary>Presses a shortcut (menu keys) on a form, as the keyboard would.</summary>
+    Public Sub Atalho(alvo As Form, teclas As Keys)
+        Dim msg = Message.Create(alvo.Handle, &H100, CType(teclas And Keys.KeyCode, IntPtr), IntPtr.Zero)
+        Dim m = GetType(Form).GetMethod("ProcessCmdKey", BindingFlags.NonPublic Or BindingFlags.Instance)
+        m.Invoke(alvo, New Object() {msg, teclas})
     End Sub
 
     ''' <summary>Raises a focus event (Enter, Leave, LostFocus, ...) on a control.</summary>

@@ -21,17 +21,17 @@ DELIMITER //
 CREATE PROCEDURE validaUsuario(IN ver_usuario VARCHAR(100), IN ver_senha VARCHAR(100),
                                IN ver_permissao INT, OUT ver_msg VARCHAR(100))
 BEGIN
-  SET ver_msg = NULL;
-  SELECT permissao INTO ver_msg FROM usuarios
-   WHERE usuario = ver_usuario AND senha = ver_senha AND ativo = 1 LIMIT 1;
+  -- A scalar subquery, not SELECT ... INTO: no row there raises warning 1329, on which MySql.Data 6.9.12
+  -- fails (NullReferenceException) when it closes the call.
+  SET ver_msg = (SELECT permissao FROM usuarios
+                  WHERE usuario = ver_usuario AND senha = ver_senha AND ativo = 1 LIMIT 1);
   IF ver_msg IS NULL THEN SET ver_msg = 'dados incorretos'; END IF;
 END //
 
 CREATE PROCEDURE VerUsuarioExiste(IN ver_usuario VARCHAR(100), OUT ver_msg VARCHAR(100),
                                   OUT ver_msg2 VARCHAR(100))
 BEGIN
-  SET ver_msg2 = NULL;
-  SELECT permissao INTO ver_msg2 FROM usuarios WHERE usuario = ver_usuario LIMIT 1;
+  SET ver_msg2 = (SELECT permissao FROM usuarios WHERE usuario = ver_usuario LIMIT 1);
   IF ver_msg2 IS NULL THEN
     SET ver_msg = 'manda ver', ver_msg2 = 'aa';
   ELSE

@@ -65,7 +65,6 @@ Public Class F_Apolices
             Dim comando As New MySql.Data.MySqlClient.MySqlCommand(consulta, conexao)
 
             l = comando.ExecuteReader
-            l.Read()
             While l.Read
                 cb_agente.Items.Add(l.Item("AgenteInt") & " | " & l.Item("CNPJ_AgenteInt"))
             End While
@@ -84,7 +83,6 @@ Public Class F_Apolices
             Dim comando As New MySql.Data.MySqlClient.MySqlCommand(consulta, conexao)
 
             l = comando.ExecuteReader
-            l.Read()
             While l.Read
                 cod = l.Item("id")
                 ' This builds the three-digit prefix that Bt_Gravar_Click parses back. For

@@ -15,7 +15,7 @@ Public Class AdministracaoTests
     ''' <summary>Double-clicks the F_Pesquisar row whose first cell is this key, as the mouse would.</summary>
     Private Sub Escolher(chave As String)
         Dim g = Telas.F_Pesquisar.DataGridView1
-        Dim linha = g.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value.ToString) = chave).Index
+        Dim linha = g.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value.ToString() = chave).Index
         For Each nome In {"OnCellClick", "OnCellDoubleClick"}
             GetType(DataGridView).GetMethod(nome, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {New DataGridViewCellEventArgs(0, linha)})
         Next
@@ -48,14 +48,15 @@ Public Class AdministracaoTests
                 f.bx_Permissao.SelectedItem = "Administrador"
                 f.bt_Gravar.PerformClick()
                 Assert.True(Disse("Usuário alterado com sucesso!"), String.Join("|", Mensagens))
-            End Sub)
-        Assert.Equal("admin|y2|1", Sql("SELECT CONCAT(permissao, '|', senha, '|', ativo) FROM usuarios WHERE usuario = 'bruno'"))
-        Run(Sub()
-                Dim f = Telas.F_Usuarios
+                Assert.Equal("admin|y2|1", Sql("SELECT CONCAT(permissao, '|', senha, '|', ativo) FROM usuarios WHERE usuario = 'bruno'"))
+
                 f.tb_Usuario.Text = "bruno"
                 Evento(f.tb_Usuario, "Leave")
                 f.bt_Excluir.PerformClick()
                 Assert.True(Disse("Usuário removido com sucesso!"), String.Join("|", Mensagens))
+                f.bt_buscar.PerformClick()
+                Application.DoEvents()
+                Assert.Equal({"ana"}, Telas.F_Pesquisar.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value.ToString()))
             End Sub)
         Assert.Equal(0, CInt(Sql("SELECT ativo FROM usuarios WHERE usuario = 'bruno'")))
     End Sub

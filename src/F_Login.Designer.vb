@@ -83,7 +83,6 @@ Partial Class F_Login
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Menu_Conexao})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(302, 24)
@@ -100,6 +99,8 @@ Partial Class F_Login
         Me.Menu_Conexao.Size = New System.Drawing.Size(66, 20)
         Me.Menu_Conexao.Text = "Conexão"
         Me.Menu_Conexao.Visible = False
+        ' Added after its ShortcutKeys are set: Mono registers a menu item's shortcut when it joins the menu.
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Menu_Conexao})
         '
         'F_Login
         '

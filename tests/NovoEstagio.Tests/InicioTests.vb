@@ -1,5 +1,6 @@
 Imports System.IO
 Imports System.Threading
+Imports System.Xml.Linq
 
 Public Class InicioTests
     Implements IDisposable
@@ -26,18 +27,27 @@ Public Class InicioTests
             End Sub)
     End Sub
 
+    ''' <summary>With a licence key in My.Settings, the check can't reach its server and the start fails.</summary>
     <Fact>
     Public Sub Inicio_ComChaveDeLicencaERecusado()
-        Run(Sub() Config.licencaUso = "CHAVE")
-        Try
-            AbrirPrograma()
-        Catch ex As Exception
-        End Try
-        Run(Sub()
-                Assert.True(False, String.Join("|", Mensagens) & Telas.F_Login.Visible & Telas.F_Principal.Visible)
-                Assert.False(Telas.F_Login.Visible)
-                Assert.False(Telas.F_Principal.Menu_Arquivo.Enabled)
-            End Sub)
+        Dim casa = CasaNova()
+        Using p = Programa(casa)
+            Janela()
+            p.Kill()
+            p.WaitForExit()
+        End Using
+        Dim cfg = Directory.GetFiles(Path.Combine(casa, ".local", "share", "NovoEstagio"), "user.config", SearchOption.AllDirectories)(0)
+        Dim doc = XDocument.Load(cfg)
+        doc.Descendants("setting").First(Function(s) s.Attribute("name").Value = "licencaUso").Element("value").Value = "CHAVE"
+        doc.Save(cfg)
+        Using p = Programa(casa)
+            Try
+                Assert.True(p.WaitForExit(60000), "the start goes on with a licence key")
+                Assert.NotEqual(0, p.ExitCode)
+            Finally
+                If Not p.HasExited Then p.Kill()
+            End Try
+        End Using
     End Sub
 
     <Fact>
@@ -143,31 +153,22 @@ Public Class InicioTests
     ''' <summary>Arquivo → Sair ends the program: run as its users run it, in its own process.</summary>
     <Fact>
     Public Sub Sair_EncerraOPrograma()
-        Dim exe = Path.Combine(Raiz, "src", "bin", "Debug", "net48", "NovoEstagio.exe")
-        Dim casa = Path.Combine(Path.GetTempPath(), "novoestagio-sair-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(casa)
-        Dim psi As New ProcessStartInfo("mono", """" & exe & """") With {
-            .UseShellExecute = False, .WorkingDirectory = Path.GetDirectoryName(exe),
-            .RedirectStandardOutput = True, .RedirectStandardError = True}
-        psi.EnvironmentVariables("HOME") = casa
-        psi.EnvironmentVariables("LANG") = "pt_BR.UTF-8"
-        Using p = Process.Start(psi)
+        Using p = Programa(CasaNova())
             Try
-                Dim janela = Xdotool("search --sync --name ""Setor de Est""").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)(0)
-                Thread.Sleep(1500)
-                Xdotool("windowfocus --sync " & janela)
-                Xdotool("mousemove --window " & janela & " 40 15 click 1")
-                Xdotool("mousemove --window " & janela & " 60 90 click 1")
+                Dim id = Janela()
+                Xdotool("windowfocus --sync " & id)
+                Xdotool("mousemove --window " & id & " 40 15 click 1")
+                Xdotool("mousemove --window " & id & " 60 90 click 1")
                 Assert.False(p.WaitForExit(1500), "Arquivo is off before login")
-                Xdotool("windowfocus --sync " & janela)
+                Xdotool("windowfocus --sync " & id)
                 Xdotool("type --delay 30 Admin")
                 Xdotool("key Tab")
                 Xdotool("type --delay 30 " & SenhaSuporte())
                 Xdotool("key Return")
                 Thread.Sleep(1500)
-                Xdotool("mousemove --window " & janela & " 40 15 click 1")
+                Xdotool("mousemove --window " & id & " 40 15 click 1")
                 Thread.Sleep(500)
-                Xdotool("mousemove --window " & janela & " 60 90 click 1")
+                Xdotool("mousemove --window " & id & " 60 90 click 1")
                 Assert.True(p.WaitForExit(15000))
                 Assert.Equal(0, p.ExitCode)
             Finally
@@ -175,6 +176,29 @@ Public Class InicioTests
             End Try
         End Using
     End Sub
+
+    ''' <summary>Starts NovoEstagio.exe under Mono, as ./start does, with its settings in HOME=casa.</summary>
+    Private Function Programa(casa As String) As Process
+        Dim exe = Path.Combine(Raiz, "src", "bin", "Debug", "net48", "NovoEstagio.exe")
+        Dim psi As New ProcessStartInfo("mono", """" & exe & """") With {
+            .UseShellExecute = False, .WorkingDirectory = Path.GetDirectoryName(exe)}
+        psi.EnvironmentVariables("HOME") = casa
+        psi.EnvironmentVariables("LANG") = "pt_BR.UTF-8"
+        Return Process.Start(psi)
+    End Function
+
+    Private Function CasaNova() As String
+        Dim casa = Path.Combine(Path.GetTempPath(), "novoestagio-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(casa)
+        Return casa
+    End Function
+
+    ''' <summary>Waits for the program's main window and gives its id.</summary>
+    Private Function Janela() As String
+        Dim id = Xdotool("search --sync --name ""Setor de Est""").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)(0)
+        Thread.Sleep(1500)
+        Return id
+    End Function
 
     Private Function Xdotool(argumentos As String) As String
         Dim psi As New ProcessStartInfo("xdotool", argumentos) With {.UseShellExecute = False, .RedirectStandardOutput = True}

@@ -374,7 +374,7 @@ erroMsg:
                 MsgBox("Falha no lançamento da data de encerramento do Termo de Compromisso de Estágio!" & vbNewLine & " A data de encerramento não pode ser anterior à data de início do Contrato.", vbCritical + vbOKOnly, My.MySettings.Default.NomeSistema_MsgBox)
                 tb_dtTermino.Focus()
                 tb_dtTermino.SelectAll()
-                validarDatas = False
+                Return False
             Else
                 validarDatas = True
             End If

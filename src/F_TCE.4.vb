@@ -104,7 +104,11 @@ erroNumero:
                 End If
                 If idApolice = 0 Then
                     GravarApolice(idApolice, idSeguradora, cb_Apolice.Text, apol_tipoVinculo, "", "1900-01-01", "1900-01-01", My.Settings.UsuarioAtivo)
+                    idApolice = ultimoRegistro("apolices", "ID")
                 End If
+            ElseIf cb_Apolice.SelectedValue IsNot Nothing Then
+                ' In the list-only style the policy is the one picked from Carregar_cbApolice's list.
+                idApolice = cb_Apolice.SelectedValue
             End If
             '   Grava dos dados do aluno
             GravarAluno(novoUsuario, tb_Matricula.Text, tb_Nome.Text, idCurso, tb_Email.Text, tb_Fone1.Text, tb_Fone2.Text)
@@ -254,14 +258,163 @@ erroNumero:
             End If
         End If
     End Sub
-    ' PLACEHOLDER (build only)
+    Private Sub Rb_Arquivado_CheckedChanged(sender As Object, e As EventArgs) Handles rb_Arquivado.CheckedChanged
+        If rb_Arquivado.Checked Then
+            cb_ArquivadoSecretaria.Enabled = True
+            cb_ArquivadoStEstagio.Enabled = True
+        End If
+    End Sub
+
+    Private Sub Rb_Localizacao_CheckedChanged(sender As Object, e As EventArgs) Handles rb_Coordenador.CheckedChanged, rb_Aluno.CheckedChanged, rb_devolvido.CheckedChanged
+        ' Fora do arquivo da IES o documento não está arquivado: desfaz o que Rb_Arquivado liberou.
+        If sender.Checked Then
+            cb_ArquivadoSecretaria.Checked = False
+            cb_ArquivadoStEstagio.Checked = False
+            cb_ArquivadoSecretaria.Enabled = False
+            cb_ArquivadoStEstagio.Enabled = False
+        End If
+    End Sub
+
+    Private Sub tb_Horario_Leave(sender As Object, e As EventArgs) Handles tb_hrInicio.Leave, tb_hrIntervalInicio.Leave, tb_hrIntervalTermino.Leave, tb_hrTermino.Leave
+        On Error GoTo erroMsg
+
+        If sender.Text <> "" Then
+            Dim hora As Date = sender.Text
+            sender.Text = Format(hora, "HH:mm")
+        End If
+        calculaHorasDoTCE()
+        Exit Sub
+erroMsg:
+        MsgBox("O valor informado não é um horário válido", vbCritical + vbOKOnly, My.Settings.NomeSistema_MsgBox)
+        sender.Clear()
+        sender.Focus()
+    End Sub
+
+    Private Sub tb_Jornada_Leave(sender As Object, e As EventArgs) Handles tb_Jornada.Leave
+        On Error GoTo erroMsg
+
+        If tb_Jornada.Text <> "" Then
+            Dim jornada As Integer = tb_Jornada.Text
+        End If
+        calculaHorasDoTCE()
+        Exit Sub
+erroMsg:
+        MsgBox("O valor informado não é um número válido", vbCritical + vbOKOnly, My.Settings.NomeSistema_MsgBox)
+        tb_Jornada.Clear()
+        tb_Jornada.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Jornada semanal do TCE (hrTCE) pela regra das consultas de F_Coordenadores e F_Finalizacao:
+    ''' a jornada informada ou, sem ela, as horas diárias dos quatro horários × 5. O total a
+    ''' integralizar são as semanas inteiras entre as datas × a jornada semanal.
+    ''' </summary>
+    Private Sub calculaHorasDoTCE()
+        On Error Resume Next
+        hrTCE = 0
+        If tb_Jornada.Text <> "" Then
+            hrTCE = tb_Jornada.Text
+        ElseIf tb_hrInicio.Text <> "" And tb_hrTermino.Text <> "" Then
+            Dim horasDia As TimeSpan = CDate(tb_hrTermino.Text) - CDate(tb_hrInicio.Text)
+            If tb_hrIntervalInicio.Text <> "" And tb_hrIntervalTermino.Text <> "" Then horasDia = horasDia - (CDate(tb_hrIntervalTermino.Text) - CDate(tb_hrIntervalInicio.Text))
+            hrTCE = Fix(horasDia.TotalHours * 5)
+        End If
+        lb_TotalHorasDia.Text = "Total Horas do TCE:    " & hrTCE & " hs"
+        lb_TotalHorasDia.Visible = True
+        If tb_dtInicio.Text <> "" And tb_dtTermino.Text <> "" Then
+            lb_TotalHorasCtt.Text = "Total de Horas a Integralizar:    " & (DateDiff(DateInterval.Day, CDate(tb_dtInicio.Text), CDate(tb_dtTermino.Text)) \ 7) * hrTCE & " hs"
+            lb_TotalHorasCtt.Visible = True
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Os TCEs já gravados da matrícula digitada, menos o aberto em lb_idTCE: F_TCE não tem a grade
+    ''' em que F_TCEnovo os carrega.
+    ''' </summary>
+    Private Function TcesDoAluno() As DataTable
+        TcesDoAluno = New DataTable
+        Dim da As New MySqlDataAdapter("SELECT * FROM tces WHERE RA = @ra AND id <> @id", conexao)
+        da.SelectCommand.Parameters.AddWithValue("@ra", tb_Matricula.Text)
+        da.SelectCommand.Parameters.AddWithValue("@id", lb_idTCE.Text)
+        da.Fill(TcesDoAluno)
+    End Function
+
     Function verificarTotalHorasDeEstagio() As Boolean
-        Return True
+        On Error Resume Next
+
+        Dim strMensagem As String = "Aluno(a) estagiando em:"
+        Dim msg As String = ""
+        Dim totalHorasEstagioAnterior As Integer = 0
+        For Each tce As DataRow In TcesDoAluno().Rows
+            Dim dataFimEstagio As Date = tce("DtTermino")
+            If DateDiff(DateInterval.Day, dataFimEstagio, Now) <= 0 Then
+                msg = msg & "   - " & tce("JornSemanal") & " h/sem em: " & Localizar_Generico_na_tabela("RazaoSocia", "empresas", "CNPJ_CPF", tce("CNPJconcedente"), "") & " (fim do contrato em : " & dataFimEstagio & ")" & vbNewLine
+                totalHorasEstagioAnterior = totalHorasEstagioAnterior + tce("JornSemanal")
+            End If
+        Next
+
+        Dim totalHorasCurso As Integer
+        If idCurso > 0 And (rb_Obrigatorio.Checked Or rb_NaoObrigatorio.Checked) Then
+            If rb_Obrigatorio.Checked Then
+                totalHorasCurso = Localizar_ID_na_tabela(idCurso, "jorObrig", "cursos")
+            Else
+                totalHorasCurso = Localizar_ID_na_tabela(idCurso, "jorNaoObrig", "cursos")
+            End If
+            If totalHorasCurso = 0 Then totalHorasCurso = 30
+        End If
+
+        If msg <> "" Then
+            msg = strMensagem & vbNewLine & msg & "   - TOTAL DE " & totalHorasEstagioAnterior & " h/sem" & vbNewLine & vbNewLine
+            Dim resposta As DialogResult
+            If totalHorasEstagioAnterior < totalHorasCurso Or (My.Settings.Perfil = "admin" And My.Settings.Admin_DoisEstágios) Or (My.Settings.Perfil = "user" And My.Settings.User_DoisEstagios) Then
+                resposta = MessageBox.Show(msg & "DESEJA CONTINUAR?", My.Settings.NomeSistema_MsgBox, MessageBoxButtons.YesNo, MessageBoxIcon.Information)
+            ElseIf My.Settings.Perfil = "admin" Or My.Settings.Perfil = "user" Then
+                resposta = MessageBox.Show(msg & "O ALUNO JÁ EXCEDEU O LIMITE DE HORAS.", My.Settings.NomeSistema_MsgBox, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
+            gb_Agente.Enabled = True
+            Return resposta = DialogResult.Yes
+        End If
     End Function
-    Function verificarTotalAnosDeEstagio() As Boolean
-        Return True
-    End Function
+
+    Public Sub verificarTotalAnosDeEstagio()
+        If tb_dtInicio.Text = "" Or tb_dtTermino.Text = "" Then Exit Sub
+        Dim totalDeDias As Integer = 0
+        ' Só os estágios anteriores do aluno na mesma empresa somam aos dois anos.
+        If novoUsuario = "temCadastro" And tb_CNPJ.Text <> "" Then
+            Dim CNPJ As String = RetiraMascaraCNPJ(tb_CNPJ.Text)
+            For Each tce As DataRow In TcesDoAluno().Rows
+                If tce("CNPJconcedente") = CNPJ Then totalDeDias = totalDeDias + DateDiff(DateInterval.Day, tce("DtInicio"), tce("DtTermino"))
+            Next
+        End If
+        totalDeDias = totalDeDias + DateDiff(DateInterval.Day, CDate(tb_dtInicio.Text), CDate(tb_dtTermino.Text))
+        Dim Result
+        If totalDeDias > 731 Then
+            If (My.Settings.Perfil = "admin" And My.Settings.Admin_MaisQ2anos = True) Or
+                (My.Settings.Perfil = "user" And My.Settings.User_MaisQ2anos = True) Then
+                Result = MessageBox.Show("Este Termo de Compromisso de estágio possui período superior a 2 anos ou o aluno possui estágio anterior nesta mesma empresa, o qual acrescido deste supera os dois anos preconizados pelo Art. 11 da Lei 11.788/08" & vbCrLf & vbCrLf &
+                                         "APESAR DA ORIENTAÇÃO, DESEJA CONTINUAR?", My.Settings.NomeSistema_MsgBox, MessageBoxButtons.YesNo, MessageBoxIcon.Information)
+            ElseIf (My.Settings.Perfil = "admin" And My.Settings.Admin_MaisQ2anos = False) Or
+                (My.Settings.Perfil = "user" And My.Settings.User_MaisQ2anos = False) Then
+                Result = MessageBox.Show("Este Termo de Compromisso de estágio possui período superior a 2 anos ou o aluno possui estágio anterior nesta mesma empresa, o qual acrescido deste supera os dois anos preconizados pelo Art. 11 da Lei 11.788/08", My.Settings.NomeSistema_MsgBox, MessageBoxButtons.OK, MessageBoxIcon.Stop)
+            End If
+            bt_Gravar.Enabled = Not (Result = DialogResult.No Or Result = DialogResult.OK)
+        Else
+            bt_Gravar.Enabled = True
+        End If
+    End Sub
+
     Private Function VerificaJornadaSemanal(horas As Integer) As Boolean
+        Dim jornadaMaxima As Integer
+        If rb_Obrigatorio.Checked Then
+            jornadaMaxima = Localizar_ID_na_tabela(idCurso, "jorObrig", "cursos")
+        ElseIf rb_NaoObrigatorio.Checked Then
+            jornadaMaxima = Localizar_ID_na_tabela(idCurso, "jorNaoObrig", "cursos")
+        End If
+        If jornadaMaxima = 0 Then jornadaMaxima = 30
+        If horas > jornadaMaxima Then
+            MsgBox("A jornada de " & horas & " horas semanais supera a máxima de " & jornadaMaxima & " horas semanais permitida para o estágio deste curso (Art. 10 da Lei 11.788/08).", vbCritical + vbOKOnly, My.Settings.NomeSistema_MsgBox)
+            Return False
+        End If
         Return True
     End Function
 End Class

@@ -1,3 +1,4 @@
+Imports MySql.Data.MySqlClient
 Partial Public Class F_TCEnovo
     Inherits System.Windows.Forms.Form
 
@@ -29,7 +30,7 @@ Partial Public Class F_TCEnovo
                 ' A grid row counts only if that agreement has the same company CNPJ and its RA
                 ' equals tb_Matricula. Agreements at other companies are left out of the two-year
                 ' total.
-                If Localizar_ID_na_tabela(idTCE & " AND CNPJconcedente = '" & Replace(CNPJ, "'", "''") & "'", "RA", "tces") = tb_Matricula.Text Then
+                If Localizar_Generico_na_tabela("RA", "tces", "id", idTCE, " AND CNPJconcedente = '" & Replace(CNPJ, "'", "''") & "'") = tb_Matricula.Text Then
                     dtI = Localizar_ID_na_tabela(idTCE, "DtInicio", "tces")
                     dtT = Localizar_ID_na_tabela(idTCE, "DtTermino", "tces")
                     ' DateDiff counts whole days and does not include the end day, so Jan 1 to Jan
@@ -255,7 +256,11 @@ erro:
             End If
             If idApolice = 0 Then
                 GravarApolice(idApolice, idSeguradora, cb_Apolice.Text, tipoV, "", CDate("1900-01-01"), CDate("1900-01-01"), My.Settings.UsuarioAtivo)
+                idApolice = ultimoRegistro("apolices", "ID")
             End If
+        ElseIf cb_Apolice.SelectedValue IsNot Nothing Then
+            ' In the list-only style the policy is the one picked from Carregar_cbApolice's list.
+            idApolice = cb_Apolice.SelectedValue
         End If
 
         ' The student is written before the overlap check. If that check stops the save, the
@@ -452,14 +457,254 @@ erro:
         Return True
     End Function
 
-    ' PLACEHOLDER (build only)
     Private Function validarDatas() As Boolean
-        Return True
+        'validando se a data de termine é posterior a data de inicio de estagio
+
+        If tb_dtInicio.Text <> "" And tb_dtTermino.Text <> "" Then
+            Dim inicio As Date = tb_dtInicio.Text
+            Dim encerramento As Date = tb_dtTermino.Text
+            If encerramento < inicio Then
+                MsgBox("Falha no lançamento da data de encerramento do Termo de Compromisso de Estágio!" & vbNewLine & " A data de encerramento não pode ser anterior à data de início do Contrato.", vbCritical + vbOKOnly, My.Settings.NomeSistema_MsgBox)
+                tb_dtTermino.Focus()
+                tb_dtTermino.SelectAll()
+                Return False
+            End If
+        End If
+
+        'validando se a data de termino é posterior à vigenciaAte do acordo
+
+        If Len(lb_vigenciaAte.Text) > 14 And tb_dtTermino.Text <> "" Then
+            Dim encerramento As Date = tb_dtTermino.Text
+            Dim vigencia As Date = Mid(lb_vigenciaAte.Text, 15, 10)
+            If encerramento > vigencia Then
+                MsgBox("Falha no lançamento da data de encerramento do Termo de Compromisso de Estágio!" & vbNewLine & " A data de encerramento não pode ser posterior à data de finalização do ACORDO DE COOPERAÇÃO, não será possível gravar este registro caso não seja atualizada uma das datas.", vbCritical + vbOKOnly, My.Settings.NomeSistema_MsgBox)
+                Return False
+            Else
+                Return True
+            End If
+
+        ElseIf Len(lb_vigenciaAte.Text) = 14 And tb_dtTermino.Text <> "" Then
+            Return True
+        End If
+
+        Return False
     End Function
+
+    ''' <summary>
+    ''' Jornada semanal do TCE (hrTCE) pela regra das consultas de F_Coordenadores e F_Finalizacao:
+    ''' a jornada informada ou, sem ela, as horas diárias dos quatro horários × 5. O total a
+    ''' integralizar são as semanas inteiras entre as datas × a jornada semanal.
+    ''' </summary>
     Private Sub calculaHorasDoTCE()
+        On Error Resume Next
+        hrTCE = 0
+        If tb_Jornada.Text <> "" Then
+            hrTCE = tb_Jornada.Text
+        ElseIf tb_hrInicio.Text <> "" And tb_hrTermino.Text <> "" Then
+            Dim horasDia As TimeSpan = CDate(tb_hrTermino.Text) - CDate(tb_hrInicio.Text)
+            If tb_hrIntervalInicio.Text <> "" And tb_hrIntervalTermino.Text <> "" Then horasDia = horasDia - (CDate(tb_hrIntervalTermino.Text) - CDate(tb_hrIntervalInicio.Text))
+            hrTCE = Fix(horasDia.TotalHours * 5)
+        End If
+        lb_TotalHorasDia.Text = "Total Horas do TCE:    " & hrTCE & " hs"
+        lb_TotalHorasDia.Visible = True
+        If tb_dtInicio.Text <> "" And tb_dtTermino.Text <> "" Then
+            lb_TotalHorasCtt.Text = "Total de Horas a Integralizar:    " & (DateDiff(DateInterval.Day, CDate(tb_dtInicio.Text), CDate(tb_dtTermino.Text)) \ 7) * hrTCE & " hs"
+            lb_TotalHorasCtt.Visible = True
+        End If
     End Sub
+
     Private Function VerificaJornadaSemanal(horas As Integer) As Boolean
+        Dim jornadaMaxima As Integer
+        If rb_Obrigatorio.Checked Then
+            jornadaMaxima = Localizar_ID_na_tabela(idCurso, "jorObrig", "cursos")
+        ElseIf rb_NaoObrigatorio.Checked Then
+            jornadaMaxima = Localizar_ID_na_tabela(idCurso, "jorNaoObrig", "cursos")
+        End If
+        If jornadaMaxima = 0 Then jornadaMaxima = 30
+        If horas > jornadaMaxima Then
+            MsgBox("A jornada de " & horas & " horas semanais supera a máxima de " & jornadaMaxima & " horas semanais permitida para o estágio deste curso (Art. 10 da Lei 11.788/08).", vbCritical, My.Settings.NomeSistema_MsgBox)
+            Return False
+        End If
         Return True
     End Function
+
+    Private Sub Rb_Localizacao_CheckedChanged(sender As Object, e As EventArgs) Handles rb_Coordenador.CheckedChanged, rb_Aluno.CheckedChanged, rb_devolvido.CheckedChanged
+        ' Fora do arquivo da IES o documento não está arquivado: desfaz o que Rb_Arquivado liberou.
+        If sender.Checked Then
+            cb_ArquivadoSecretaria.Checked = False
+            cb_ArquivadoStEstagio.Checked = False
+            cb_ArquivadoSecretaria.Enabled = False
+            cb_ArquivadoStEstagio.Enabled = False
+        End If
+    End Sub
+
+    Private Sub tb_Matricula_Enter(sender As Object, e As EventArgs) Handles tb_Matricula.Enter
+        limpar(False)
+    End Sub
+
+    Private Sub tb_CNPJ_LostFocus(sender As Object, e As EventArgs) Handles tb_CNPJ.LostFocus
+        BuscarConcedente()
+        validarDatas()
+    End Sub
+
+    Private Sub bt_acordo_LostFocus(sender As Object, e As EventArgs) Handles bt_acordo.LostFocus
+        BuscarConcedente()
+    End Sub
+
+    Sub BuscarConcedente()
+        On Error Resume Next
+
+        If tb_CNPJ.Text <> "" Then
+            Dim cnpj As String
+            If Mid(tb_CNPJ.Text, Len(tb_CNPJ.Text) - 2, 1) = "-" Then
+                cnpj = RetiraMascaraCNPJ(tb_CNPJ.Text)
+            Else
+                cnpj = tb_CNPJ.Text
+            End If
+
+            If ValidaCFP_CNPJ(cnpj) = False Then
+                MsgBox($"O CNPJ ou CPF informado não pôde ser validado.{vbNewLine}É necessário informar um CNPJ ou CPF válido para continuar", MsgBoxStyle.Critical, "Erro Crítico")
+                tb_CNPJ.Focus()
+                tb_CNPJ.SelectAll()
+                Exit Sub
+            End If
+            tb_CNPJ.Text = ColocaMascaraCNPJ(cnpj)
+            Dim acordoAdt As Integer
+
+            If rb_AgenteOutro.Checked And Localizar_Generico_na_tabela("CNPJ_CPF", "acordos", "CNPJ_CPF", cnpj, "AND formaAssinatura = 'agenteInt'") = cnpj Then
+                acordoAdt = Localizar_Generico_na_tabela("ID", "acordos", "CNPJ_CPF", cnpj, "AND formaAssinatura = 'agenteInt'")
+            ElseIf rb_AgenteIES.Checked And Localizar_Generico_na_tabela("CNPJ_CPF", "acordos", "CNPJ_CPF", cnpj, "AND formaAssinatura <> 'agenteInt'") = cnpj Then
+                acordoAdt = Localizar_Generico_na_tabela("ID", "acordos", "CNPJ_CPF", cnpj, "AND formaAssinatura <> 'agenteInt'")
+            Else
+                Dim txt As String
+                If rb_Obrigatorio.Checked Then
+                    txt = "Via Agente de Integração"
+                Else
+                    txt = "Contratação Direta"
+                End If
+                MsgBox("Não consta Acordo de Cooperação com esta empresa nesta modalidade, '" &
+                    txt & "', ou o acordo está vencido. Mostra-se necessário cadastrar o Acordo para continuar o registro do TCE.", MsgBoxStyle.Information, My.Settings.NomeSistema_MsgBox)
+                tb_CNPJ.Focus()
+                tb_CNPJ.SelectAll()
+                Exit Sub
+            End If
+            Dim dtAss As Date = Localizar_ID_na_tabela(acordoAdt, "dtAssinatura", "acordos")
+            Dim dtEnc As Date = Localizar_ID_na_tabela(acordoAdt, "dtEncerramento", "acordos")
+            lb_assinadoEm.Text = "Assinado em: " & Format(dtAss, "dd/MM/yyyy")
+            If dtEnc = "01/01/0001" Then
+                lb_vigenciaAte.Text = "Vigência até: "
+            Else
+                lb_vigenciaAte.Text = "Vigência até: " & Format(dtEnc, "dd/MM/yyyy")
+            End If
+            lb_assinadoEm.Visible = True
+            lb_vigenciaAte.Visible = True
+            tb_Razao.Text = Localizar_Generico_na_tabela("RazaoSocia", "empresas", "CNPJ_CPF", cnpj, "")
+            gb_Estagio.Enabled = True
+            gb_Seguradora.Enabled = True
+            gb_Documentos.Enabled = True
+            gb_Localizacao.Enabled = True
+        End If
+
+    End Sub
+
+    Private Sub Cb_Companhia_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cb_Companhia.SelectedIndexChanged
+        If cb_Companhia.Text <> "" And lb_idTCE.Text = 0 Then
+            idSeguradora = Localizar_Generico_na_tabela("id", "seguradoras", "seguradora", cb_Companhia.Text, "")
+            lb_idSeguradora.Text = "ID Seguradora: " & idSeguradora
+            If agenteInt = "00000000000000" And rb_Obrigatorio.Checked Then
+                tipoVinculo = "própria"
+            ElseIf agenteInt <> "00000000000000" Then
+                tipoVinculo = "agente int"
+            Else
+                tipoVinculo = "emp concedente"
+            End If
+            Carregar_cbApolice(agenteInt, tipoVinculo)
+            If cb_Apolice.Items.Count = 1 Then cb_Apolice.SelectedIndex = 0
+        End If
+    End Sub
+
+    Public Sub Carregar_cbApolice(CNPJ_agentInt As String, tipoDEvinculo As String)
+        'busca a apolice no DB, deve ter a mesma seguradora, o mesmo agente integrador e estar vigente
+        Try
+            abrir()
+            Dim comandoSQL As String = "SELECT * FROM apolices WHERE CNPJagenteInt = @cnpjAgente AND idSeguradora = @idSeguradora AND (vigenciaATE >= CURDATE() OR vigenciaATE IS NULL) AND tipoVinculo = @tipoVinculo "
+            Dim Cmd As New MySqlCommand(comandoSQL, conexao)
+            Cmd.Parameters.AddWithValue("@cnpjAgente", CNPJ_agentInt)
+            Cmd.Parameters.AddWithValue("@idSeguradora", idSeguradora)
+            Cmd.Parameters.AddWithValue("@tipoVinculo", tipoDEvinculo)
+            Dim da As New MySqlDataAdapter(Cmd)
+            Dim dt As New DataTable
+            da.Fill(dt)
+            cb_Apolice.ValueMember = "ID"
+            cb_Apolice.DisplayMember = "numApolice"
+            cb_Apolice.DataSource = dt
+        Catch ex As Exception
+
+        End Try
+        conexao.Close()
+        cb_Apolice.SelectedIndex = -1
+    End Sub
+
+    Private Sub tb_dtInicio_Leave(sender As Object, e As EventArgs) Handles tb_dtInicio.Leave
+        On Error GoTo erroMsg
+
+        If tb_dtInicio.Text <> "" Then
+            Dim data As Date = tb_dtInicio.Text
+            tb_dtInicio.Text = Format(data, "dd/MM/yyyy")
+            validarDatas()
+            verificarTotalAnosDeEstagio()
+        End If
+        Exit Sub
+erroMsg:
+        MsgBox("O valor informado não é uma data válida", MsgBoxStyle.Critical, My.Settings.NomeSistema_MsgBox)
+        tb_dtInicio.Clear()
+        tb_dtInicio.Focus()
+    End Sub
+
+    Private Sub tb_dtTermino_Leave(sender As Object, e As EventArgs) Handles tb_dtTermino.Leave
+        On Error GoTo erroMsg
+
+        If tb_dtTermino.Text <> "" Then
+            Dim data As Date = tb_dtTermino.Text
+            tb_dtTermino.Text = Format(data, "dd/MM/yyyy")
+            validarDatas()
+            verificarTotalAnosDeEstagio()
+            calculaHorasDoTCE()
+        End If
+        Exit Sub
+erroMsg:
+        MsgBox("O valor informado não é uma data válida", MsgBoxStyle.Critical, My.Settings.NomeSistema_MsgBox)
+        tb_dtTermino.Clear()
+        tb_dtTermino.Focus()
+    End Sub
+
+    Private Sub tb_Horario_Leave(sender As Object, e As EventArgs) Handles tb_hrInicio.Leave, tb_hrIntervalInicio.Leave, tb_hrIntervalTermino.Leave, tb_hrTermino.Leave
+        On Error GoTo erroMsg
+
+        If sender.Text <> "" Then
+            Dim hora As Date = sender.Text
+            sender.Text = Format(hora, "HH:mm")
+        End If
+        calculaHorasDoTCE()
+        Exit Sub
+erroMsg:
+        MsgBox("O valor informado não é um horário válido", MsgBoxStyle.Critical, My.Settings.NomeSistema_MsgBox)
+        sender.Clear()
+        sender.Focus()
+    End Sub
+
+    Private Sub tb_Jornada_Leave(sender As Object, e As EventArgs) Handles tb_Jornada.Leave
+        On Error GoTo erroMsg
+
+        If tb_Jornada.Text <> "" Then
+            Dim jornada As Integer = tb_Jornada.Text
+        End If
+        calculaHorasDoTCE()
+        Exit Sub
+erroMsg:
+        MsgBox("O valor informado não é um número válido", MsgBoxStyle.Critical, My.Settings.NomeSistema_MsgBox)
+        tb_Jornada.Clear()
+        tb_Jornada.Focus()
+    End Sub
 
 End Class

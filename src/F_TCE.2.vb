@@ -217,6 +217,7 @@ Partial Public Class F_TCE
         lb_TotalHorasCtt.Text = "Total de Horas a Integralizar:    0 hs"
         cb_Companhia.Items.Clear()
         cb_Companhia.Text = ""
+        cb_Apolice.DataSource = Nothing
         cb_Apolice.Items.Clear()
         cb_Apolice.Text = ""
         cb_Companhia.SelectedIndex = -1

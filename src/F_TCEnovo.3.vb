@@ -79,6 +79,7 @@ Partial Public Class F_TCEnovo
         'seguradora     
         cb_Apolice.Text = ""   ' tces - Idapolice
         cb_Apolice.SelectedIndex = -1
+        cb_Apolice.DataSource = Nothing ' the list Carregar_cbApolice binds goes too
         If cb_Apolice.Items.Count <> 0 Then cb_Apolice.Items.Clear() 'atenção: o RESET também remove os itens do ComboBox
         cb_Companhia.Text = "" '     tces - IdSeguradora   
         cb_Companhia.SelectedIndex = -1   '-1 representa Vazio (nenhum index selecionado) 

@@ -1,0 +1,110 @@
+Imports System.Reflection
+
+Public Class TceTests
+    Implements IDisposable
+
+    Const EmpresaA = "11222333000181", EmpresaB = "44555666000181", SemAcordo = "77888999000181", Agente = "12345678000100"
+
+    ''' <summary>A course (from the 2nd period, at most 20 h/week non-mandatory), companies with agreements, an agent, and a policy for the school and one for the agent.</summary>
+    Public Sub New()
+        Limpar()
+        Run(Sub()
+                GravarCurso(0, "DIREITO", "", "", 300, 3, 2, 0, 20, True, False, 0)
+                For Each c In {EmpresaA, EmpresaB, SemAcordo}
+                    GravarEmpresa(c, "EMPRESA " & c, "PJ")
+                Next
+                GravarAcordo(0, EmpresaA, 1, Today.AddYears(-1), Today.AddYears(5), "proprio", "nobrig", 1)
+                GravarAcordo(0, EmpresaB, 1, Today.AddYears(-1), Today.AddYears(5), "proprio", "nobrig", 1)
+                GravarAcordo(0, EmpresaA, 1, Today.AddYears(-1), Today.AddYears(5), "agenteInt", "nobrig", 1)
+                GravarAgente(Agente, "AGENTE X", "", Today.AddYears(-1), Today.AddYears(5), "", "", "", "", True, 1)
+                GravarSeguradora(0, "SEGURA SA")
+                GravarSeguradora(0, "PROTEGE SA")
+                GravarApolice(0, 1, "AP-100", "emp concedente", "00000000000000", Today.AddYears(-1), Today.AddYears(1), 1)
+                GravarApolice(0, 2, "AP-200", "agente int", Agente, Today.AddYears(-1), Today.AddYears(1), 1)
+            End Sub)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Limpar()
+    End Sub
+
+    Private Function Abrir() As F_TCEnovo
+        Telas.F_Principal.MenuSistemas_TCE2.PerformClick()
+        Return Telas.F_TCEnovo
+    End Function
+
+    Private Sub Digitar(c As Control, texto As String, Optional depois As String = "Leave")
+        c.Text = texto
+        Evento(c, depois)
+    End Sub
+
+    ''' <summary>Types a non-mandatory term into F_TCEnovo as a user would, leaving each field; days count from today.</summary>
+    Private Sub Preencher(f As F_TCEnovo, ra As String, Optional agente As Boolean = False, Optional cnpj As String = EmpresaA,
+                          Optional inicio As Integer = 0, Optional fim As Integer = 180, Optional jornada As String = "", Optional bolsa As String = "800")
+        f.rb_NaoObrigatorio.Checked = True
+        Evento(f.tb_Matricula, "Enter")
+        Digitar(f.tb_Matricula, ra, "LostFocus")
+        If f.tb_Nome.Text = "" Then f.tb_Nome.Text = "MARIA" : f.cb_Curso.SelectedIndex = 0
+        Digitar(f.tb_Periodo, "4", "LostFocus")
+        If agente Then f.rb_AgenteOutro.Checked = True : f.cb_AgenteInt.SelectedIndex = 0 Else f.rb_AgenteIES.Checked = True
+        Digitar(f.tb_CNPJ, cnpj, "LostFocus")
+        f.tb_Super.Text = "JOAO"
+        Digitar(f.tb_dtInicio, Format(Today.AddDays(inicio), "dd/MM/yyyy"))
+        Digitar(f.tb_dtTermino, Format(Today.AddDays(fim), "dd/MM/yyyy"))
+        If jornada = "" Then
+            Digitar(f.tb_hrInicio, "8:00")
+            Digitar(f.tb_hrTermino, "12:00")
+        Else
+            Digitar(f.tb_Jornada, jornada)
+        End If
+        Digitar(f.tb_Bolsa, bolsa)
+        If f.cb_Companhia.SelectedIndex < 0 Then f.cb_Companhia.SelectedIndex = 0
+        f.cb_TCE.Checked = True
+        f.rb_Coordenador.Checked = True
+    End Sub
+
+    Const Linha = "SELECT CONCAT_WS('|', RA, CNPJagenteIntegracao, CNPJconcedente, supervisor, EstagioObrigatorio, DtInicio, HrInicio, HrFim, JornSemanal, ValorBolsa, Idapolice, EntregaTCE, StatusLocalizacao) FROM tces WHERE id = "
+
+    <Fact>
+    Public Sub Tce_CadastraPeloMenuEAlteraPeloHistorico()
+        Entrar("admin")
+        Run(Sub()
+                Dim f = Abrir()
+                Preencher(f, "2024001")
+                Assert.Equal("Total Horas do TCE:    20 hs", f.lb_TotalHorasDia.Text)
+                f.bt_Gravar.PerformClick()
+            End Sub)
+        Assert.True(Disse("cadastrado com sucesso"), String.Join("|", Mensagens))
+        Assert.Equal("2024001|00000000000000|11222333000181|JOAO|0|" & Format(Today, "yyyy-MM-dd") & "|08:00:00|12:00:00|20|800.00|1|1|coordenacao", Sql(Linha & "1"))
+        Assert.Equal("MARIA", Sql("SELECT Aluno FROM alunos WHERE RA = '2024001'"))
+
+        Run(Sub() Telas.F_Principal.MenuArquivo_Logoff.PerformClick())
+        Run(Sub() GravarUsuario(0, "bia", "s3nha", "user", True))
+        Login("bia", "s3nha")
+        Run(Sub()
+                Dim f = Abrir()
+                Preencher(f, "2024001", agente:=True, inicio:=200, fim:=380, jornada:="15")
+                f.bt_Gravar.PerformClick()
+            End Sub)
+        Assert.True(Disse("cadastrado com sucesso"), String.Join("|", Mensagens))
+        Assert.Equal("2024001|12345678000100|11222333000181|JOAO|0|" & Format(Today.AddDays(200), "yyyy-MM-dd") & "|00:00:00|00:00:00|15|800.00|2|1|coordenacao", Sql(Linha & "2"))
+
+        Run(Sub()
+                Dim f = Telas.F_TCEnovo
+                f.rb_NaoObrigatorio.Checked = True
+                Evento(f.tb_Matricula, "Enter")
+                Digitar(f.tb_Matricula, "2024001", "LostFocus")
+                f.bt_Anteriores.PerformClick()
+                Application.DoEvents()
+                Dim g = Telas.F_Pesquisar.DataGridView1
+                Dim args As New DataGridViewCellEventArgs(0, 1)
+                GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {args})
+                GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {args})
+                f.tb_Super.Text = "PEDRO"
+                f.bt_Gravar.PerformClick()
+            End Sub)
+        Assert.True(Disse("alterado com sucesso"), String.Join("|", Mensagens))
+        Assert.Equal("2024001|12345678000100|11222333000181|PEDRO|0|" & Format(Today.AddDays(200), "yyyy-MM-dd") & "|00:00:00|00:00:00|15|800.00|2|1|coordenacao", Sql(Linha & "2"))
+    End Sub
+
+End Class

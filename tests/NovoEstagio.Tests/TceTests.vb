@@ -38,29 +38,31 @@ Public Class TceTests
         Evento(c, depois)
     End Sub
 
-    ''' <summary>Types a non-mandatory term into F_TCEnovo as a user would, leaving each field; days count from today.</summary>
-    Private Sub Preencher(f As F_TCEnovo, ra As String, Optional agente As Boolean = False, Optional cnpj As String = EmpresaA,
+    ''' <summary>Types a non-mandatory term into F_TCEnovo (or its twin F_TCE) as a user would, leaving each field; days count from today.</summary>
+    Private Sub Preencher(f As Form, ra As String, Optional agente As Boolean = False, Optional cnpj As String = EmpresaA,
                           Optional inicio As Integer = 0, Optional fim As Integer = 180, Optional jornada As String = "", Optional bolsa As String = "800")
-        f.rb_NaoObrigatorio.Checked = True
-        Evento(f.tb_Matricula, "Enter")
-        Digitar(f.tb_Matricula, ra, "LostFocus")
-        If f.tb_Nome.Text = "" Then f.tb_Nome.Text = "MARIA" : f.cb_Curso.SelectedIndex = 0
-        Digitar(f.tb_Periodo, "4", "LostFocus")
-        If agente Then f.rb_AgenteOutro.Checked = True : f.cb_AgenteInt.SelectedIndex = 0 Else f.rb_AgenteIES.Checked = True
-        Digitar(f.tb_CNPJ, cnpj, "LostFocus")
-        f.tb_Super.Text = "JOAO"
-        Digitar(f.tb_dtInicio, Format(Today.AddDays(inicio), "dd/MM/yyyy"))
-        Digitar(f.tb_dtTermino, Format(Today.AddDays(fim), "dd/MM/yyyy"))
+        Dim c = Function(nome As String) CObj(f.Controls.Find(nome, True)(0))
+        c("rb_NaoObrigatorio").Checked = True
+        Evento(c("tb_Matricula"), "Enter")
+        Digitar(c("tb_Matricula"), ra, "LostFocus")
+        c("tb_Nome").Focus() ' the real focus leaves the field too, as the program's own Focus calls would move it later
+        If c("tb_Nome").Text = "" Then c("tb_Nome").Text = "MARIA" : c("cb_Curso").SelectedIndex = 0
+        Digitar(c("tb_Periodo"), "4", "LostFocus")
+        If agente Then c("rb_AgenteOutro").Checked = True : c("cb_AgenteInt").SelectedIndex = 0 Else c("rb_AgenteIES").Checked = True
+        Digitar(c("tb_CNPJ"), cnpj, "LostFocus")
+        c("tb_Super").Text = "JOAO"
+        Digitar(c("tb_dtInicio"), Format(Today.AddDays(inicio), "dd/MM/yyyy"))
+        Digitar(c("tb_dtTermino"), Format(Today.AddDays(fim), "dd/MM/yyyy"))
         If jornada = "" Then
-            Digitar(f.tb_hrInicio, "8:00")
-            Digitar(f.tb_hrTermino, "12:00")
+            Digitar(c("tb_hrInicio"), "8:00")
+            Digitar(c("tb_hrTermino"), "12:00")
         Else
-            Digitar(f.tb_Jornada, jornada)
+            Digitar(c("tb_Jornada"), jornada)
         End If
-        Digitar(f.tb_Bolsa, bolsa)
-        If f.cb_Companhia.SelectedIndex < 0 Then f.cb_Companhia.SelectedIndex = 0
-        f.cb_TCE.Checked = True
-        f.rb_Coordenador.Checked = True
+        Digitar(c("tb_Bolsa"), bolsa)
+        If c("cb_Companhia").SelectedIndex < 0 Then c("cb_Companhia").SelectedIndex = 0
+        c("cb_TCE").Checked = True
+        c("rb_Coordenador").Checked = True
     End Sub
 
     Const Linha = "SELECT CONCAT_WS('|', RA, CNPJagenteIntegracao, CNPJconcedente, supervisor, EstagioObrigatorio, DtInicio, HrInicio, HrFim, JornSemanal, ValorBolsa, Idapolice, EntregaTCE, StatusLocalizacao) FROM tces WHERE id = "
@@ -105,6 +107,108 @@ Public Class TceTests
             End Sub)
         Assert.True(Disse("alterado com sucesso"), String.Join("|", Mensagens))
         Assert.Equal("2024001|12345678000100|11222333000181|PEDRO|0|" & Format(Today.AddDays(200), "yyyy-MM-dd") & "|00:00:00|00:00:00|15|800.00|2|1|coordenacao", Sql(Linha & "2"))
+    End Sub
+
+    Private Function Tces() As Long
+        Return Sql("SELECT COUNT(*) FROM tces")
+    End Function
+
+    Private Sub Gravar(f As Form, trecho As String)
+        Mensagens.Clear()
+        CType(f.Controls.Find("bt_Gravar", True)(0), Button).PerformClick()
+        Assert.True(Disse(trecho), String.Join("|", Mensagens))
+    End Sub
+
+    <Fact>
+    Public Sub Gravar_RecusaTerminoAntesDoInicioJornadaAcimaDoCursoESemBolsa()
+        Entrar("admin")
+        Run(Sub()
+                Dim f = Abrir()
+                Preencher(f, "2024001")
+                Digitar(f.tb_dtTermino, Format(Today.AddDays(-1), "dd/MM/yyyy"))
+                Gravar(f, "não pode ser anterior à data de início")
+                Digitar(f.tb_dtTermino, Format(Today.AddDays(180), "dd/MM/yyyy"))
+                Digitar(f.tb_Jornada, "25")
+                Gravar(f, "supera a máxima de 20 horas semanais permitida para o estágio deste curso (Art. 10 da Lei 11.788/08)")
+                Digitar(f.tb_Jornada, "")
+                Digitar(f.tb_Bolsa, "")
+                Gravar(f, "Art. 12")
+            End Sub)
+        Assert.Equal(0L, Tces())
+    End Sub
+
+    <Fact>
+    Public Sub Entrada_RecusaPeriodoAbaixoDoMinimoEEmpresaSemAcordoNaModalidade()
+        Entrar("admin")
+        Run(Sub()
+                Dim f = Abrir()
+                f.rb_Obrigatorio.Checked = True
+                Digitar(f.tb_Matricula, "2024001", "LostFocus")
+                f.cb_Curso.SelectedIndex = 0
+                Digitar(f.tb_Periodo, "2", "LostFocus")
+                Assert.True(Disse("estágio obrigatório a partir do 3º período"))
+                Assert.Equal("", f.tb_Periodo.Text)
+                f.rb_AgenteIES.Checked = True
+                Digitar(f.tb_CNPJ, SemAcordo, "LostFocus")
+                Assert.True(Disse("Não consta Acordo de Cooperação com esta empresa"))
+                Assert.False(f.gb_Estagio.Enabled)
+                Mensagens.Clear()
+                f.rb_AgenteOutro.Checked = True
+                f.cb_AgenteInt.SelectedIndex = 0
+                Digitar(f.tb_CNPJ, EmpresaB, "LostFocus")
+                Assert.True(Disse("Não consta Acordo de Cooperação com esta empresa"))
+                Assert.False(f.gb_Estagio.Enabled)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DoisAnos_ContaEstagiosAnterioresSoNaMesmaEmpresa()
+        Sql("INSERT INTO alunos (RA, Aluno, idCurso) VALUES ('2024002', 'ANA', 1)")
+        Sql("INSERT INTO tces (RA, CNPJconcedente, DtInicio, DtTermino, JornSemanal) VALUES ('2024002', '" & EmpresaA & "', CURDATE() - INTERVAL 520 DAY, CURDATE() - INTERVAL 20 DAY, 20)")
+        Entrar("admin")
+        Run(Sub()
+                Dim f = Abrir()
+                Preencher(f, "2024002", cnpj:=EmpresaB, fim:=300)
+                Assert.False(Disse("Art. 11"))
+                Assert.True(f.bt_Gravar.Enabled)
+                Digitar(f.tb_CNPJ, EmpresaA, "LostFocus")
+                Digitar(f.tb_dtTermino, Format(Today.AddDays(300), "dd/MM/yyyy"))
+                Assert.True(Disse("supera os dois anos preconizados pelo Art. 11"))
+                Assert.False(f.bt_Gravar.Enabled)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Choque_RecusaEstagiosSimultaneosAcimaDoLimiteDoCurso()
+        Sql("INSERT INTO alunos (RA, Aluno, idCurso) VALUES ('2024002', 'ANA', 1)")
+        Sql("INSERT INTO tces (RA, CNPJconcedente, DtInicio, DtTermino, JornSemanal) VALUES ('2024002', '" & EmpresaA & "', CURDATE() - INTERVAL 30 DAY, CURDATE() + INTERVAL 100 DAY, 15)")
+        Entrar("user", "bia")
+        Run(Sub()
+                Dim f = Abrir()
+                Preencher(f, "2024002", cnpj:=EmpresaB, jornada:="10")
+                Gravar(f, "já possui/possuirár um ou mais estágios vigentes")
+                Assert.Equal(1L, Tces())
+                Digitar(f.tb_dtInicio, Format(Today.AddDays(101), "dd/MM/yyyy"))
+                Gravar(f, "cadastrado com sucesso")
+            End Sub)
+        Assert.Equal(2L, Tces())
+    End Sub
+
+    <Fact>
+    Public Sub TceAntigo_GravaComAJornadaDosHorarios()
+        Entrar("admin")
+        Run(Sub()
+                Dim f = Telas.F_TCE
+                f.MdiParent = Telas.F_Principal
+                f.Show()
+                Preencher(f, "2024003", agente:=True)
+                Digitar(f.tb_dtTermino, Format(Today.AddDays(-1), "dd/MM/yyyy"))
+                f.bt_Gravar.PerformClick()
+                Assert.Equal(0L, Tces())
+                Digitar(f.tb_dtTermino, Format(Today.AddDays(180), "dd/MM/yyyy"))
+                Gravar(f, "cadastrado com sucesso")
+            End Sub)
+        Assert.Equal("2024003|12345678000100|11222333000181|JOAO|0|" & Format(Today, "yyyy-MM-dd") & "|08:00:00|12:00:00|20|800.00|2|1|coordenacao", Sql(Linha & "1"))
     End Sub
 
 End Class

@@ -196,7 +196,7 @@ Public Class TceTests
 
     <Fact>
     Public Sub TceAntigo_GravaComAJornadaDosHorarios()
-        Entrar("admin")
+        Entrar("user", "bia")
         Run(Sub()
                 Dim f = Telas.F_TCE
                 f.MdiParent = Telas.F_Principal

@@ -5,7 +5,7 @@ Public Class TceTests
 
     Const EmpresaA = "11222333000181", EmpresaB = "44555666000181", SemAcordo = "77888999000181", Agente = "12345678000100"
 
-    ''' <summary>A course (from the 2nd period, at most 20 h/week non-mandatory), companies with agreements, an agent, and a policy for the school and one for the agent.</summary>
+    ''' <summary>A course (mandatory from the 3rd period; non-mandatory from the 2nd, at most 20 h/week), companies with agreements, an agent, and a policy for the school and one for the agent.</summary>
     Public Sub New()
         Limpar()
         Run(Sub()
@@ -65,6 +65,16 @@ Public Class TceTests
         c("rb_Coordenador").Checked = True
     End Sub
 
+    Private Function Tces() As Long
+        Return Sql("SELECT COUNT(*) FROM tces")
+    End Function
+
+    Private Sub Gravar(f As Form, trecho As String)
+        Mensagens.Clear()
+        CType(f.Controls.Find("bt_Gravar", True)(0), Button).PerformClick()
+        Assert.True(Disse(trecho), String.Join("|", Mensagens))
+    End Sub
+
     Const Linha = "SELECT CONCAT_WS('|', RA, CNPJagenteIntegracao, CNPJconcedente, supervisor, EstagioObrigatorio, DtInicio, HrInicio, HrFim, JornSemanal, ValorBolsa, Idapolice, EntregaTCE, StatusLocalizacao) FROM tces WHERE id = "
 
     <Fact>
@@ -74,6 +84,7 @@ Public Class TceTests
                 Dim f = Abrir()
                 Preencher(f, "2024001")
                 Assert.Equal("Total Horas do TCE:    20 hs", f.lb_TotalHorasDia.Text)
+                Assert.Equal("Total de Horas a Integralizar:    500 hs", f.lb_TotalHorasCtt.Text)
                 f.bt_Gravar.PerformClick()
             End Sub)
         Assert.True(Disse("cadastrado com sucesso"), String.Join("|", Mensagens))
@@ -107,16 +118,6 @@ Public Class TceTests
             End Sub)
         Assert.True(Disse("alterado com sucesso"), String.Join("|", Mensagens))
         Assert.Equal("2024001|12345678000100|11222333000181|PEDRO|0|" & Format(Today.AddDays(200), "yyyy-MM-dd") & "|00:00:00|00:00:00|15|800.00|2|1|coordenacao", Sql(Linha & "2"))
-    End Sub
-
-    Private Function Tces() As Long
-        Return Sql("SELECT COUNT(*) FROM tces")
-    End Function
-
-    Private Sub Gravar(f As Form, trecho As String)
-        Mensagens.Clear()
-        CType(f.Controls.Find("bt_Gravar", True)(0), Button).PerformClick()
-        Assert.True(Disse(trecho), String.Join("|", Mensagens))
     End Sub
 
     <Fact>

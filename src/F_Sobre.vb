@@ -1,7 +1,7 @@
 Public Class F_Sobre
 
     Private Sub F_Sobre_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        lb_Nome.Text = My.Settings.NomeSistema_MsgBox
+        lb_Nome.Text = My.Application.Info.ProductName
         lb_Versao.Text = F_Principal.Rodape_Versao.Text
     End Sub
 

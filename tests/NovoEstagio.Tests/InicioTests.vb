@@ -123,7 +123,7 @@ Public Class InicioTests
                 Telas.F_Principal.Menu_Sobre.PerformClick()
                 Dim sobre = Telas.F_Sobre
                 Assert.True(sobre.Visible)
-                Assert.Equal(Config.NomeSistema_MsgBox, sobre.lb_Nome.Text)
+                Assert.Equal("NovoEstagio", sobre.lb_Nome.Text)
                 Assert.Equal(Telas.F_Principal.Rodape_Versao.Text, sobre.lb_Versao.Text)
                 Assert.NotNull(sobre.pb_Sobre.Image)
                 sobre.bt_Sair.PerformClick()

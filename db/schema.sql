@@ -312,7 +312,9 @@ BEGIN
   END IF;
 END //
 
-CREATE PROCEDURE GravarAtdo(IN ver_ID INT, IN ver_RA VARCHAR(30), IN ver_dtatendimento DATE, IN ver_horaatendimento TIME,
+-- The hour comes as a date and time (M_Funcoes.GravarAtdo's horagravacao As Date): a TIME parameter
+-- would truncate it with note 1265, on which MySql.Data 6.9.12 fails (NullReferenceException).
+CREATE PROCEDURE GravarAtdo(IN ver_ID INT, IN ver_RA VARCHAR(30), IN ver_dtatendimento DATE, IN ver_horaatendimento DATETIME,
                             IN ver_IDmotivo INT, IN ver_respimediata TEXT, IN ver_respposterior TEXT,
                             IN ver_respdemais TEXT, IN ver_meioAtd VARCHAR(20), IN ver_conclusaoAtend INT,
                             IN ver_logUsuario INT, OUT ver_msg VARCHAR(100))
@@ -320,12 +322,12 @@ BEGIN
   IF ver_ID = 0 THEN
     INSERT INTO atendimento (RA, dtatendimento, horaatendimento, IDmotivo, respimediata, respposterior, respdemais,
                              meioAtd, conclusaoAtend, logUsuario)
-    VALUES (ver_RA, NULLIF(ver_dtatendimento, '1900-01-01'), ver_horaatendimento, ver_IDmotivo, ver_respimediata,
+    VALUES (ver_RA, NULLIF(ver_dtatendimento, '1900-01-01'), TIME(ver_horaatendimento), ver_IDmotivo, ver_respimediata,
             ver_respposterior, ver_respdemais, ver_meioAtd, ver_conclusaoAtend, ver_logUsuario);
     SET ver_msg = 'gravado';
   ELSE
     UPDATE atendimento SET RA = ver_RA, dtatendimento = NULLIF(ver_dtatendimento, '1900-01-01'),
-                           horaatendimento = ver_horaatendimento, IDmotivo = ver_IDmotivo,
+                           horaatendimento = TIME(ver_horaatendimento), IDmotivo = ver_IDmotivo,
                            respimediata = ver_respimediata, respposterior = ver_respposterior,
                            respdemais = ver_respdemais, meioAtd = ver_meioAtd,
                            conclusaoAtend = ver_conclusaoAtend, logUsuario = ver_logUsuario

@@ -67,7 +67,7 @@ Public Class F_Exportar
         cb_agentes.Checked = True
         cb_agentes.Text = "Retirar Acordos de" & vbNewLine & "Cooperação assinados via" & vbNewLine & "Agente de Integração"
 
-        DataGridView1.DataSource = ""
+        DataGridView1.DataSource = Nothing
 
     End Sub
 

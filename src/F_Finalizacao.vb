@@ -353,7 +353,7 @@ Public Class F_Finalizacao
 
         If Localizar_Generico_na_tabela("ra", "alunos", "ra", tb_Matricula.Text, "") = tb_Matricula.Text Then
             tb_Nome.Text = Localizar_Generico_na_tabela("aluno", "alunos", "ra", tb_Matricula.Text, "")
-            cb_Curso.SelectedValue = Localizar_Generico_na_tabela("idcurso", "alunos", "ra", tb_Matricula.Text, "")
+            cb_Curso.SelectedValue = CInt(Localizar_Generico_na_tabela("idcurso", "alunos", "ra", tb_Matricula.Text, ""))
             tb_Email.Text = Localizar_Generico_na_tabela("email", "alunos", "ra", tb_Matricula.Text, "")
             tb_Fone1.Text = Localizar_Generico_na_tabela("fone1", "alunos", "ra", tb_Matricula.Text, "")
             tb_Fone2.Text = Localizar_Generico_na_tabela("fone2", "alunos", "ra", tb_Matricula.Text, "")
@@ -662,7 +662,7 @@ ErrTrap:
 
     End Sub
 
-    Private Sub tb_horasRealizadas_ControlRemoved(sender As Object, e As ControlEventArgs) Handles tb_horasRealizadas.ControlRemoved
+    Private Sub tb_horasRealizadas_ControlRemoved(sender As Object, e As EventArgs) Handles tb_horasRealizadas.Leave
         On Error GoTo ErrTrap
 
         If tb_horasRealizadas.Text <> "" Then

@@ -18,7 +18,7 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
 
-        Public ReadOnly Property Workbooks As New Workbooks
+        Public ReadOnly Property Workbooks As New Workbooks(celulas)
         Public ReadOnly Property Columns As New Columns
 
         Public Property Cells(row As Integer, col As Integer) As Object
@@ -69,7 +69,15 @@ Namespace Microsoft.Office.Interop.Excel
     End Class
 
     Public Class Workbooks
+        Private ReadOnly celulas As System.Collections.IDictionary
+
+        Friend Sub New(celulas As System.Collections.IDictionary)
+            Me.celulas = celulas
+        End Sub
+
+        ' A new workbook: its active sheet, the one Cells writes, starts empty.
         Public Sub Add(Optional template As Object = Nothing)
+            celulas.Clear()
         End Sub
     End Class
 

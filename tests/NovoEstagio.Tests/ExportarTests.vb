@@ -14,6 +14,8 @@ Public Class ExportarTests
                 GravarAluno("novo", "2019001", "Maria", 1, "", "", "")
                 GravarAluno("novo", "2019002", "Pedro", 2, "", "", "")
                 GravarMotivoAtdo(0, "DÚVIDA", True)
+                GravarAtdo(0, "2019001", Today, Now, 1, "ok", "", "", "presencial", True, 1)
+                GravarAtdo(0, "2019002", Today, Now, 1, "ver", "", "", "email", False, 1)
                 GravarEmpresa(EmpresaA, "EMPRESA A", "juridica")
                 GravarEmpresa(EmpresaB, "EMPRESA B", "juridica")
                 GravarAcordo(0, EmpresaA, 1, Today.AddYears(-1), Today.AddYears(5), "proprio", "obrigt", 1)
@@ -23,8 +25,6 @@ Public Class ExportarTests
                 GravarTCE(0, "2019001", 4, "00000000000000", EmpresaA, "JOAO", "", "", "", True, Today.AddDays(-30), Today.AddDays(100), "08:00", "12:00", "13:00", "17:00", 20, 800, 0, True, False, False, False, False, "IES", "sala estagio", 1)
                 GravarTCE(0, "2019002", 4, Agente, EmpresaB, "JOSE", "", "", "", False, Today.AddDays(-200), Today.AddDays(-10), "08:00", "12:00", "13:00", "17:00", 20, 900, 0, True, False, False, False, False, "IES", "sala estagio", 1)
             End Sub)
-        Sql("INSERT INTO atendimento (RA, dtatendimento, horaatendimento, IDmotivo, respimediata, meioAtd, conclusaoAtend, logUsuario) " &
-            "VALUES ('2019001', CURDATE(), '10:00', 1, 'ok', 'presencial', 1, 1), ('2019002', CURDATE(), '11:00', 1, 'ver', 'email', 0, 1)")
         Entrar("admin")
         Run(Sub() Telas.F_Principal.MenuAdmin_ExportarExcel.PerformClick())
     End Sub

@@ -63,31 +63,19 @@ Public Class F_Acordo
         If nome <> "" Then tb_razao.Text = nome
     End Sub
 
-    Private Sub tb_dtAssinatura_Leave(sender As Object, e As EventArgs) Handles tb_dtAssinatura.Leave
+    Private Sub tb_datas_Leave(sender As Object, e As EventArgs) Handles tb_dtAssinatura.Leave, tb_dtEncerramento.Leave
         ' se a data não válida foi informada
+        Dim tb As TextBox = sender
         On Error GoTo erro
-        If tb_dtAssinatura.Text <> "" Then
+        If tb.Text <> "" Then
             Dim dAux As Date
-            dAux = tb_dtAssinatura.Text
-            tb_dtAssinatura.Text = Format(dAux, "dd/MM/yyyy")
+            dAux = tb.Text
+            tb.Text = Format(dAux, "dd/MM/yyyy")
         End If
         Exit Sub
 erro:
         MsgBox("A data informada não é uma data válida", MsgBoxStyle.Critical, My.Settings.NomeSistema_MsgBox)
-        tb_dtAssinatura.Clear()
-    End Sub
-
-    Private Sub tb_dtEncerramento_Leave(sender As Object, e As EventArgs) Handles tb_dtEncerramento.Leave
-        On Error GoTo erro
-        If tb_dtEncerramento.Text <> "" Then
-            Dim dAux As Date
-            dAux = tb_dtEncerramento.Text
-            tb_dtEncerramento.Text = Format(dAux, "dd/MM/yyyy")
-        End If
-        Exit Sub
-erro:
-        MsgBox("A data informada não é uma data válida", MsgBoxStyle.Critical, My.Settings.NomeSistema_MsgBox)
-        tb_dtEncerramento.Clear()
+        tb.Clear()
     End Sub
 
     Private Sub Bt_Gravar_Click(sender As Object, e As EventArgs) Handles bt_Gravar.Click

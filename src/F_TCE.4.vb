@@ -41,6 +41,8 @@ erroNumero:
     End Sub
 
     Private Sub Bt_Gravar_Click(sender As Object, e As EventArgs) Handles bt_Gravar.Click
+        ' hrTCE is read by VerificaJornadaSemanal and stored below, as in F_TCEnovo.
+        calculaHorasDoTCE()
         If tb_Matricula.Text = "" Or tb_Periodo.Text = "" Or
             (Not rb_AgenteIES.Checked And Not rb_AgenteOutro.Checked) Or
             (rb_AgenteOutro.Checked And cb_AgenteInt.Text = "") Or

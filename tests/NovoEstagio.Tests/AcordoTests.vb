@@ -1,13 +1,5 @@
 Public Class AcordoTests
-    Implements IDisposable
-
-    Public Sub New()
-        Limpar()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Limpar()
-    End Sub
+    Inherits TesteDeTela
 
     ''' <summary>Fills the agreement fields of F_Acordo and presses Gravar.</summary>
     Private Sub GravarAcordoNaTela(f As F_Acordo, curso As Integer)

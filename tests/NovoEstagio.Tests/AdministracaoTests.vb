@@ -2,15 +2,7 @@ Imports System.Reflection
 
 ''' <summary>The screens of the menu Administração, logged in as an administrator.</summary>
 Public Class AdministracaoTests
-    Implements IDisposable
-
-    Public Sub New()
-        Limpar()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Limpar()
-    End Sub
+    Inherits TesteDeTela
 
     ''' <summary>Double-clicks the F_Pesquisar row whose first cell is this key, as the mouse would.</summary>
     Private Sub Escolher(chave As String)

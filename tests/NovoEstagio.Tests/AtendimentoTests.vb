@@ -1,15 +1,7 @@
 Imports System.Reflection
 
 Public Class AtendimentoTests
-    Implements IDisposable
-
-    Public Sub New()
-        Limpar()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Limpar()
-    End Sub
+    Inherits TesteDeTela
 
     ''' <summary>Double-clicks a row of a grid, as the mouse would (CellClick, then CellDoubleClick).</summary>
     Private Sub DuploClique(grade As DataGridView, linha As Integer)

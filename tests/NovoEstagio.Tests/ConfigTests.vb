@@ -1,13 +1,5 @@
 Public Class ConfigTests
-    Implements IDisposable
-
-    Public Sub New()
-        Limpar()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Limpar()
-    End Sub
+    Inherits TesteDeTela
 
     Private Sub TrocarSenha(atual As String, nova As String, confirma As String)
         Run(Sub()

@@ -1,13 +1,12 @@
 Imports System.IO
 
 Public Class ExportarTests
-    Implements IDisposable
+    Inherits TesteDeTela
 
     Const EmpresaA = "11222333000181", EmpresaB = "44555666000181", Agente = "12345678000100"
 
     ''' <summary>Two courses, a student of each, service visits, agreements and terms of both, and the user "ana" (id 1) who recorded them.</summary>
     Public Sub New()
-        Limpar()
         Run(Sub()
                 GravarCurso(0, "DIREITO", "", "", 300, 3, 2, 0, 20, True, False, 0)
                 GravarCurso(0, "MEDICINA", "", "", 300, 3, 2, 0, 20, True, False, 0)
@@ -27,10 +26,6 @@ Public Class ExportarTests
             End Sub)
         Entrar("admin")
         Run(Sub() Telas.F_Principal.MenuAdmin_ExportarExcel.PerformClick())
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Limpar()
     End Sub
 
     ''' <summary>Presses Exportar and gives the lines of the sheet the Excel stand-in saved.</summary>

@@ -1,13 +1,12 @@
 Imports System.Reflection
 
 Public Class FinalizacaoTests
-    Implements IDisposable
+    Inherits TesteDeTela
 
     Const Ra = "2019001", Empresa = "11222333000181"
 
     ''' <summary>A course (mandatory from the 3rd period, aproveitamento from the 2nd semester, dispensa allowed), a student with a term of the 4th and one of the 2nd semester.</summary>
     Public Sub New()
-        Limpar()
         Run(Sub()
                 GravarCurso(0, "DIREITO", "", "", 300, 3, 2, 0, 20, True, True, 2)
                 GravarAluno("novo", Ra, "Maria", 1, "maria@x.br", "", "")
@@ -15,10 +14,6 @@ Public Class FinalizacaoTests
                 GravarTCE(0, Ra, 4, "00000000000000", Empresa, "JOAO", "", "", "", True, #8/1/2019#, #12/1/2019#, "08:00", "12:00", "13:00", "17:00", 20, 800, 0, True, False, False, False, False, "IES", "sala estagio", 1)
                 GravarTCE(0, Ra, 2, "00000000000000", Empresa, "JOAO", "", "", "", False, #2/1/2018#, #6/1/2018#, "08:00", "12:00", "13:00", "17:00", 20, 800, 0, True, False, False, False, False, "IES", "sala estagio", 1)
             End Sub)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Limpar()
     End Sub
 
     ''' <summary>Types the student's RA and period into F_Finalizacao, as a user coming back would, and presses Próximo.</summary>

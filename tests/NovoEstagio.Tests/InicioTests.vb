@@ -3,15 +3,7 @@ Imports System.Threading
 Imports System.Xml.Linq
 
 Public Class InicioTests
-    Implements IDisposable
-
-    Public Sub New()
-        Limpar()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Limpar()
-    End Sub
+    Inherits TesteDeTela
 
     <Fact>
     Public Sub Inicio_AbreComLoginERodape()

@@ -1,13 +1,12 @@
 Imports System.Reflection
 
 Public Class TceTests
-    Implements IDisposable
+    Inherits TesteDeTela
 
     Const EmpresaA = "11222333000181", EmpresaB = "44555666000181", SemAcordo = "77888999000181", Agente = "12345678000100"
 
     ''' <summary>A course (mandatory from the 3rd period; non-mandatory from the 2nd, at most 20 h/week), companies with agreements, an agent, and a policy for the school and one for the agent.</summary>
     Public Sub New()
-        Limpar()
         Run(Sub()
                 GravarCurso(0, "DIREITO", "", "", 300, 3, 2, 0, 20, True, False, 0)
                 For Each c In {EmpresaA, EmpresaB, SemAcordo}
@@ -22,10 +21,6 @@ Public Class TceTests
                 GravarApolice(0, 1, "AP-100", "emp concedente", "00000000000000", Today.AddYears(-1), Today.AddYears(1), 1)
                 GravarApolice(0, 2, "AP-200", "agente int", Agente, Today.AddYears(-1), Today.AddYears(1), 1)
             End Sub)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Limpar()
     End Sub
 
     Private Function Abrir() As F_TCEnovo

@@ -233,3 +233,17 @@ Friend Module Ui
     End Function
 
 End Module
+
+''' <summary>A test class of the program's forms: each test starts and ends with Limpar.</summary>
+Public MustInherit Class TesteDeTela
+    Implements IDisposable
+
+    Protected Sub New()
+        Limpar()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Limpar()
+    End Sub
+
+End Class

@@ -158,10 +158,13 @@ Public Class InicioTests
                 Xdotool("type --delay 30 " & SenhaSuporte())
                 Xdotool("key Return")
                 Thread.Sleep(1500)
-                Xdotool("mousemove --window " & id & " 40 15 click 1")
-                Thread.Sleep(500)
-                Xdotool("mousemove --window " & id & " 60 90 click 1")
-                Assert.True(p.WaitForExit(15000))
+                For tentativa = 1 To 5
+                    Xdotool("mousemove --window " & id & " 40 15 click 1")
+                    Thread.Sleep(700)
+                    Xdotool("mousemove --window " & id & " 60 90 click 1")
+                    If p.WaitForExit(3000) Then Exit For
+                Next
+                Assert.True(p.HasExited)
                 Assert.Equal(0, p.ExitCode)
             Finally
                 If Not p.HasExited Then p.Kill()
@@ -195,9 +198,9 @@ Public Class InicioTests
     Private Function Xdotool(argumentos As String) As String
         Dim psi As New ProcessStartInfo("xdotool", argumentos) With {.UseShellExecute = False, .RedirectStandardOutput = True}
         Using p = Process.Start(psi)
-            Dim saida = p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
-            Return saida
+            Dim saida = p.StandardOutput.ReadToEndAsync()
+            If Not p.WaitForExit(30000) Then p.Kill()
+            Return saida.Result
         End Using
     End Function
 

@@ -51,13 +51,16 @@ Friend Module Ui
     Public Sub Run(acao As Action)
         Iniciar()
         Dim erro As Exception = Nothing
-        bomba.Invoke(New Action(Sub()
-                                    Try
-                                        acao()
-                                    Catch ex As Exception
-                                        erro = ex
-                                    End Try
-                                End Sub))
+        Dim feito = bomba.BeginInvoke(New Action(Sub()
+                                                     Try
+                                                         acao()
+                                                     Catch ex As Exception
+                                                         erro = ex
+                                                     End Try
+                                                 End Sub))
+        If Not feito.AsyncWaitHandle.WaitOne(TimeSpan.FromMinutes(2)) Then
+            Throw New TimeoutException("the UI thread is stuck; open: " & String.Join(", ", Application.OpenForms.Cast(Of Form).Select(Function(f) f.GetType().Name & " '" & f.Text & "'")))
+        End If
         If erro Is Nothing AndAlso erros.Count > 0 Then erro = erros(0)
         erros.Clear()
         If erro IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(erro).Throw()

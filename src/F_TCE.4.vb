@@ -306,27 +306,9 @@ erroMsg:
         tb_Jornada.Focus()
     End Sub
 
-    ''' <summary>
-    ''' Jornada semanal do TCE (hrTCE) pela regra das consultas de F_Coordenadores e F_Finalizacao:
-    ''' a jornada informada ou, sem ela, as horas diárias dos quatro horários × 5. O total a
-    ''' integralizar são as semanas inteiras entre as datas × a jornada semanal.
-    ''' </summary>
+    ''' <summary>Jornada semanal do TCE (hrTCE), com os totais mostrados; a regra está em M_Funcoes.</summary>
     Private Sub calculaHorasDoTCE()
-        On Error Resume Next
-        hrTCE = 0
-        If tb_Jornada.Text <> "" Then
-            hrTCE = tb_Jornada.Text
-        ElseIf tb_hrInicio.Text <> "" And tb_hrTermino.Text <> "" Then
-            Dim horasDia As TimeSpan = CDate(tb_hrTermino.Text) - CDate(tb_hrInicio.Text)
-            If tb_hrIntervalInicio.Text <> "" And tb_hrIntervalTermino.Text <> "" Then horasDia = horasDia - (CDate(tb_hrIntervalTermino.Text) - CDate(tb_hrIntervalInicio.Text))
-            hrTCE = Fix(horasDia.TotalHours * 5)
-        End If
-        lb_TotalHorasDia.Text = "Total Horas do TCE:    " & hrTCE & " hs"
-        lb_TotalHorasDia.Visible = True
-        If tb_dtInicio.Text <> "" And tb_dtTermino.Text <> "" Then
-            lb_TotalHorasCtt.Text = "Total de Horas a Integralizar:    " & (DateDiff(DateInterval.Day, CDate(tb_dtInicio.Text), CDate(tb_dtTermino.Text)) \ 7) * hrTCE & " hs"
-            lb_TotalHorasCtt.Visible = True
-        End If
+        hrTCE = HorasSemanaisDoTCE(tb_Jornada, tb_hrInicio, tb_hrIntervalInicio, tb_hrIntervalTermino, tb_hrTermino, tb_dtInicio, tb_dtTermino, lb_TotalHorasDia, lb_TotalHorasCtt)
     End Sub
 
     ''' <summary>
@@ -406,17 +388,6 @@ erroMsg:
     End Sub
 
     Private Function VerificaJornadaSemanal(horas As Integer) As Boolean
-        Dim jornadaMaxima As Integer
-        If rb_Obrigatorio.Checked Then
-            jornadaMaxima = Localizar_ID_na_tabela(idCurso, "jorObrig", "cursos")
-        ElseIf rb_NaoObrigatorio.Checked Then
-            jornadaMaxima = Localizar_ID_na_tabela(idCurso, "jorNaoObrig", "cursos")
-        End If
-        If jornadaMaxima = 0 Then jornadaMaxima = 30
-        If horas > jornadaMaxima Then
-            MsgBox("A jornada de " & horas & " horas semanais supera a máxima de " & jornadaMaxima & " horas semanais permitida para o estágio deste curso (Art. 10 da Lei 11.788/08).", vbCritical + vbOKOnly, My.Settings.NomeSistema_MsgBox)
-            Return False
-        End If
-        Return True
+        Return JornadaSemanalPermitida(horas, idCurso, rb_Obrigatorio.Checked, rb_NaoObrigatorio.Checked)
     End Function
 End Class

@@ -723,4 +723,47 @@ Module M_Funcoes
         End Try
         conexao.Close()
     End Function
+
+    ''' <summary>
+    ''' Jornada semanal de um TCE (F_TCEnovo e F_TCE), pela regra das consultas de F_Coordenadores e
+    ''' F_Finalizacao: a jornada informada ou, sem ela, as horas diárias dos quatro horários × 5.
+    ''' Mostra essa jornada e o total a integralizar: semanas inteiras entre as datas × a jornada.
+    ''' </summary>
+    Public Function HorasSemanaisDoTCE(jornada As TextBox, hrInicio As TextBox, hrIntervalInicio As TextBox, hrIntervalTermino As TextBox, hrTermino As TextBox, dtInicio As TextBox, dtTermino As TextBox, totalDia As Label, totalCtt As Label) As Integer
+        On Error Resume Next
+        Dim horas As Integer = 0
+        If jornada.Text <> "" Then
+            horas = jornada.Text
+        ElseIf hrInicio.Text <> "" And hrTermino.Text <> "" Then
+            Dim horasDia As TimeSpan = CDate(hrTermino.Text) - CDate(hrInicio.Text)
+            If hrIntervalInicio.Text <> "" And hrIntervalTermino.Text <> "" Then horasDia = horasDia - (CDate(hrIntervalTermino.Text) - CDate(hrIntervalInicio.Text))
+            horas = Fix(horasDia.TotalHours * 5)
+        End If
+        HorasSemanaisDoTCE = horas
+        totalDia.Text = "Total Horas do TCE:    " & horas & " hs"
+        totalDia.Visible = True
+        If dtInicio.Text <> "" And dtTermino.Text <> "" Then
+            totalCtt.Text = "Total de Horas a Integralizar:    " & (DateDiff(DateInterval.Day, CDate(dtInicio.Text), CDate(dtTermino.Text)) \ 7) * horas & " hs"
+            totalCtt.Visible = True
+        End If
+    End Function
+
+    ''' <summary>
+    ''' Recusa uma jornada semanal acima da do curso para o tipo de estágio (jorObrig / jorNaoObrig; 30
+    ''' onde não há, como em verificarChoqueEstagio), conforme o Art. 10 da Lei 11.788/08.
+    ''' </summary>
+    Public Function JornadaSemanalPermitida(horas As Integer, idCurso As Integer, obrigatorio As Boolean, naoObrigatorio As Boolean) As Boolean
+        Dim jornadaMaxima As Integer
+        If obrigatorio Then
+            jornadaMaxima = Localizar_ID_na_tabela(idCurso, "jorObrig", "cursos")
+        ElseIf naoObrigatorio Then
+            jornadaMaxima = Localizar_ID_na_tabela(idCurso, "jorNaoObrig", "cursos")
+        End If
+        If jornadaMaxima = 0 Then jornadaMaxima = 30
+        If horas > jornadaMaxima Then
+            MsgBox("A jornada de " & horas & " horas semanais supera a máxima de " & jornadaMaxima & " horas semanais permitida para o estágio deste curso (Art. 10 da Lei 11.788/08).", vbCritical, My.Settings.NomeSistema_MsgBox)
+            Return False
+        End If
+        Return True
+    End Function
 End Module

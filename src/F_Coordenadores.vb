@@ -26,8 +26,8 @@ Public Class F_Coordenadores
         ' SE ESTIVER ENTRE OS MESES DE JAN. À JUN., O ESTÁGIO SERÁ REALIZADO NO 1º SEMESTRE DO ANO
         ' SE ESTIVER ENTRE OS MESES DE JUL. À DEZ., O ESTÁGIO SERÁ REALIZADO NO 2º SEMESTRE DO ANO
 
-        Dim ano As Integer = 2019
-        Dim mes As Integer = 12
+        Dim ano As Integer = Year(Today)
+        Dim mes As Integer = Month(Today)
 
         ' Months 7 to 12 map to the second semester starting in July, the rest to the first
         ' starting in January. Example: ano 2019, mes 12 gives "2019/2" and a cutoff of

@@ -18,7 +18,7 @@ Public Class F_Cursos
         i = 1
         ' Entry i gets the name stored under ID i, with the index zero-padded to three digits for
         ' TestarCombBoxCurso.
-        For Ix = 1 To ultimoRegistro("cursos", "ID")
+        For Ix As Integer = 1 To ultimoRegistro("cursos", "ID")
             cb_Curso.Items.Add(Format(i, "000") & " | " & Localizar_ID_na_tabela(i, "curso", "cursos"))
             i = i + 1
         Next

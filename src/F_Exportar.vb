@@ -80,7 +80,7 @@ Public Class F_Exportar
 
         ' Course IDs are read one by one from 1 up to the last ID; only courses whose "ativo" is
         ' not 0 are listed.
-        For x = primeiroID To ultimoRegistro("cursos", "ID")
+        For x As Integer = primeiroID To ultimoRegistro("cursos", "ID")
 
             Dim atv = Localizar_ID_na_tabela(x, "ativo", "cursos")
 

@@ -22,8 +22,8 @@ Public Class F_Finalizacao
         ' calcula o semestre vigente
         Dim strAno, strSemestre As String
         Dim intAno, intMes As Integer
-        intAno = 2019
-        intMes = 12
+        intAno = Year(Today)
+        intMes = Month(Today)
 
         strAno = CStr(intAno)
 

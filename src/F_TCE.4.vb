@@ -93,7 +93,7 @@ erroNumero:
                 ElseIf rb_AgenteIES.Checked And rb_NaoObrigatorio.Checked Then
                     apol_tipoVinculo = "emp concedente"
                 ElseIf rb_AgenteIES.Checked And rb_Obrigatorio.Checked Then
-                    apol_tipoVinculo = "emp concedente"
+                    apol_tipoVinculo = "própria"
                 End If
 
                 '   localizar id da seguradora cadastrada

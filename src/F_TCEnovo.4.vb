@@ -238,13 +238,12 @@ erro:
         ' is not found is created below.
         If cb_Companhia.DropDownStyle = ComboBoxStyle.DropDown Then
             Dim tipoV As String
-            ' Both IES branches give "emp concedente". Only an external agent gives "agente int".
             If rb_AgenteOutro.Checked = True Then
                 tipoV = "agente int"
             ElseIf rb_AgenteIES.Checked And rb_NaoObrigatorio.Checked Then
                 tipoV = "emp concedente"
             ElseIf rb_AgenteIES.Checked And rb_Obrigatorio.Checked Then
-                tipoV = "emp concedente"
+                tipoV = "própria"
             End If
             idSeguradora = Localizar_Generico_na_tabela("id", "seguradoras", "seguradora", cb_Companhia.Text, "")
             idApolice = Localizar_Generico_na_tabela("id", "apolices", "numApolice", cb_Apolice.Text, " AND idSeguradora = " & idSeguradora & " AND tipoVinculo = '" & tipoV & "'")

@@ -212,7 +212,7 @@ Namespace My
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("server=127.0.0.1;port=3306;user id=novoestagio;password=novoestagio;database=renvero_SetorEstagioCALRIRIO;CheckParameters=false;SslMode=None;Allow User Variables=true")>  _
         Public Property conexao2() As String
             Get
                 Return CType(Me("conexao2"),String)

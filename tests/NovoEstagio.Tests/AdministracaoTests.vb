@@ -117,6 +117,15 @@ Public Class AdministracaoTests
                 f.bt_Gravar.PerformClick()
                 Assert.True(Disse("Curso alterado com sucesso!"), String.Join("|", Mensagens))
 
+                f.cb_Curso.Text = "DIREITO"
+                Evento(f.cb_Curso, "Leave")
+                f.tb_Coordenador.Text = "CARLA"
+                f.rb_Ativo.Checked = True
+                f.bt_Gravar.PerformClick()
+                Assert.Equal({"001 | ENFERMAGEM", "002 | DIREITO"}, f.cb_Curso.Items.Cast(Of String)())
+                f.cb_Curso.SelectedIndex = 1
+                Assert.Equal("CARLA", f.tb_Coordenador.Text)
+
                 f.bt_buscar.PerformClick()
                 Application.DoEvents()
                 Escolher("1")
@@ -124,7 +133,7 @@ Public Class AdministracaoTests
                 Assert.Equal("001 | ENFERMAGEM", f.cb_Curso.Text)
                 Assert.Equal("BETO", f.tb_Coordenador.Text)
             End Sub)
-        Assert.Equal("1|ENFERMAGEM|BETO|300|1", Sql("SELECT CONCAT_WS('|', COUNT(*), MAX(curso), MAX(coordenador), MAX(horasEstagio), MAX(ativo)) FROM cursos"))
+        Assert.Equal("2|ENFERMAGEM|BETO|300|1", Sql("SELECT CONCAT_WS('|', (SELECT COUNT(*) FROM cursos), curso, coordenador, horasEstagio, ativo) FROM cursos WHERE ID = 1"))
     End Sub
 
     <Fact>

@@ -94,7 +94,6 @@ Public Class ExportarTests
         Run(Sub()
                 Dim f = Telas.F_Exportar
                 f.rb_TCE.Checked = True
-                f.rb_02_gb01.Checked = True
                 f.cb_Curso.SelectedItem = "MEDICINA"
             End Sub)
         Dim linhas = Exportar()

@@ -4,6 +4,8 @@ Public Class FinalizacaoTests
     Inherits TesteDeTela
 
     Const Ra = "2019001", Empresa = "11222333000181"
+    ''' <summary>Today's semester: January to June is /1, July to December /2.</summary>
+    Private ReadOnly Semestre As String = Year(Today) & If(Month(Today) < 7, "/1", "/2")
 
     ''' <summary>A course (mandatory from the 3rd period, aproveitamento from the 2nd semester, dispensa allowed), a student with a term of the 4th and one of the 2nd semester.</summary>
     Public Sub New()
@@ -62,13 +64,13 @@ Public Class FinalizacaoTests
                 f.rb_EstagioAnterior.Checked = True
                 Clicar(f, 1)
                 f.bt_Gravar.PerformClick()
-                Assert.Equal("2|2019/2", Sql("SELECT CONCAT_WS('|', idTce, semestre) FROM tces_aproveitamento"))
+                Assert.Equal("2|" & Semestre, Sql("SELECT CONCAT_WS('|', idTce, semestre) FROM tces_aproveitamento"))
 
                 f.rb_outro.Checked = True
                 f.rb_servidor.Checked = True
                 f.dt_entrega.Value = #12/10/2019#
                 f.bt_Gravar.PerformClick()
-                Assert.Equal("2019001|servidor|2019-12-10||2019/2", Sql("SELECT CONCAT_WS('|', matricula, motivo, dtEntrega, IFNULL(dtAceite, ''), semestre) FROM tces_dispensa"))
+                Assert.Equal("2019001|servidor|2019-12-10||" & Semestre, Sql("SELECT CONCAT_WS('|', matricula, motivo, dtEntrega, IFNULL(dtAceite, ''), semestre) FROM tces_dispensa"))
 
                 f = Aluno()
                 f.rb_aproveitamento.Checked = True
@@ -132,12 +134,14 @@ Public Class FinalizacaoTests
                 GravarTCE(0, Ra, 5, "00000000000000", Empresa, "JOAO", "", "", "", False, #9/2/2019#, #11/30/2019#, "08:00", "12:00", "13:00", "17:00", 0, 600, 0, True, False, False, False, False, "IES", "sala estagio", 1)
                 GravarFinalizacao(0, 1, Ra, 4, 330, True, True, True)
                 GravarCursosCoord(0, 1, False, 1, 0, 0)
+                ' The 2019 terms move to this year, the 2018 one to last year: the semester's cut keeps the same ones.
+                Sql("UPDATE tces SET DtInicio = DtInicio + INTERVAL " & (Year(Today) - 2019) & " YEAR, DtTermino = DtTermino + INTERVAL " & (Year(Today) - 2019) & " YEAR")
             End Sub)
         Entrar("coord", "carla")
         Run(Sub()
                 Telas.F_Principal.MenuCoord_Controle.PerformClick()
                 Dim f = Telas.F_Coordenadores
-                Assert.Equal("2019/2", f.tb_semestre.Text)
+                Assert.Equal(Semestre, f.tb_semestre.Text)
                 Assert.Equal(1, f.cb_curso.Items.Count)
                 f.cb_curso.SelectedIndex = 0
                 Assert.Equal("Total de registros: 2", f.lb_totalRegistros.Text)

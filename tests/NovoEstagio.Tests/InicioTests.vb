@@ -7,6 +7,34 @@ Public Class InicioTests
 
     <Fact>
     Public Sub Inicio_AbreComLoginERodape()
+        ' Started twice in a new home, the second start reads what the first saved: a wrong password
+        ' is looked up in the database and refused in a box titled with NomeSistema_MsgBox (without
+        ' the connection, an untitled "Ops!" box comes first).
+        Dim casa = CasaNova()
+        For inicio = 1 To 2
+            Using p = Programa(casa)
+                Try
+                    Dim id = Janela()
+                    If inicio = 2 Then
+                        Xdotool("windowfocus --sync " & id)
+                        Xdotool("type --delay 30 fulano")
+                        Xdotool("key Tab")
+                        Xdotool("type --delay 30 errada")
+                        Xdotool("key Return")
+                        Dim caixa = ""
+                        For tentativa = 1 To 20
+                            caixa = Xdotool("search --name ""^Setor de Est.*gio - CALRIRIO$""")
+                            If caixa <> "" Then Exit For
+                            Thread.Sleep(500)
+                        Next
+                        Assert.True(caixa <> "", "the second start shows no box titled 'Setor de Estágio - CALRIRIO'")
+                    End If
+                Finally
+                    p.Kill()
+                    p.WaitForExit()
+                End Try
+            End Using
+        Next
         AbrirPrograma()
         Run(Sub()
                 Assert.True(Telas.F_Login.Visible)

@@ -5,7 +5,7 @@ Public Class TceTests
 
     Const EmpresaA = "11222333000181", EmpresaB = "44555666000181", SemAcordo = "77888999000181", Agente = "12345678000100"
 
-    ''' <summary>A course (mandatory from the 3rd period; non-mandatory from the 2nd, at most 20 h/week), companies with agreements, an agent, and a policy for the school and one for the agent.</summary>
+    ''' <summary>A course (mandatory from the 3rd period; non-mandatory from the 2nd, at most 20 h/week), companies with agreements, an agent, and policies: the school's for host companies and its own (one insurer), and one for the agent.</summary>
     Public Sub New()
         Run(Sub()
                 GravarCurso(0, "DIREITO", "", "", 300, 3, 2, 0, 20, True, False, 0)
@@ -20,6 +20,7 @@ Public Class TceTests
                 GravarSeguradora(0, "PROTEGE SA")
                 GravarApolice(0, 1, "AP-100", "emp concedente", "00000000000000", Today.AddYears(-1), Today.AddYears(1), 1)
                 GravarApolice(0, 2, "AP-200", "agente int", Agente, Today.AddYears(-1), Today.AddYears(1), 1)
+                GravarApolice(0, 1, "AP-300", "própria", "00000000000000", Today.AddYears(-1), Today.AddYears(1), 1)
             End Sub)
     End Sub
 
@@ -33,11 +34,12 @@ Public Class TceTests
         Evento(c, depois)
     End Sub
 
-    ''' <summary>Types a non-mandatory term into F_TCEnovo (or its twin F_TCE) as a user would, leaving each field; days count from today.</summary>
+    ''' <summary>Types a term (non-mandatory unless told) into F_TCEnovo (or its twin F_TCE) as a user would, leaving each field; days count from today.</summary>
     Private Sub Preencher(f As Form, ra As String, Optional agente As Boolean = False, Optional cnpj As String = EmpresaA,
-                          Optional inicio As Integer = 0, Optional fim As Integer = 180, Optional jornada As String = "", Optional bolsa As String = "800")
+                          Optional inicio As Integer = 0, Optional fim As Integer = 180, Optional jornada As String = "", Optional bolsa As String = "800",
+                          Optional obrigatorio As Boolean = False)
         Dim c = Function(nome As String) CObj(f.Controls.Find(nome, True)(0))
-        c("rb_NaoObrigatorio").Checked = True
+        c(If(obrigatorio, "rb_Obrigatorio", "rb_NaoObrigatorio")).Checked = True
         Evento(c("tb_Matricula"), "Enter")
         Digitar(c("tb_Matricula"), ra, "LostFocus")
         c("tb_Nome").Focus() ' the real focus leaves the field too, as the program's own Focus calls would move it later
@@ -85,6 +87,14 @@ Public Class TceTests
         Assert.True(Disse("cadastrado com sucesso"), String.Join("|", Mensagens))
         Assert.Equal("2024001|00000000000000|11222333000181|JOAO|0|" & Format(Today, "yyyy-MM-dd") & "|08:00:00|12:00:00|20|800.00|1|1|coordenacao", Sql(Linha & "1"))
         Assert.Equal("MARIA", Sql("SELECT Aluno FROM alunos WHERE RA = '2024001'"))
+        ' A mandatory term via the school: the school's own policy picked from the list is the one stored.
+        Run(Sub()
+                Dim f = Telas.F_TCEnovo
+                Preencher(f, "2024004", obrigatorio:=True)
+                Assert.Equal("AP-300", f.cb_Apolice.Text)
+                f.bt_Gravar.PerformClick()
+            End Sub)
+        Assert.Equal("1|3|3", Sql("SELECT CONCAT_WS('|', EstagioObrigatorio, Idapolice, (SELECT COUNT(*) FROM apolices)) FROM tces WHERE RA = '2024004'"))
 
         Run(Sub() Telas.F_Principal.MenuArquivo_Logoff.PerformClick())
         Run(Sub() GravarUsuario(0, "bia", "s3nha", "user", True))
@@ -95,7 +105,7 @@ Public Class TceTests
                 f.bt_Gravar.PerformClick()
             End Sub)
         Assert.True(Disse("cadastrado com sucesso"), String.Join("|", Mensagens))
-        Assert.Equal("2024001|12345678000100|11222333000181|JOAO|0|" & Format(Today.AddDays(200), "yyyy-MM-dd") & "|00:00:00|00:00:00|15|800.00|2|1|coordenacao", Sql(Linha & "2"))
+        Assert.Equal("2024001|12345678000100|11222333000181|JOAO|0|" & Format(Today.AddDays(200), "yyyy-MM-dd") & "|00:00:00|00:00:00|15|800.00|2|1|coordenacao", Sql(Linha & "3"))
 
         Run(Sub()
                 Dim f = Telas.F_TCEnovo
@@ -112,7 +122,7 @@ Public Class TceTests
                 f.bt_Gravar.PerformClick()
             End Sub)
         Assert.True(Disse("alterado com sucesso"), String.Join("|", Mensagens))
-        Assert.Equal("2024001|12345678000100|11222333000181|PEDRO|0|" & Format(Today.AddDays(200), "yyyy-MM-dd") & "|00:00:00|00:00:00|15|800.00|2|1|coordenacao", Sql(Linha & "2"))
+        Assert.Equal("2024001|12345678000100|11222333000181|PEDRO|0|" & Format(Today.AddDays(200), "yyyy-MM-dd") & "|00:00:00|00:00:00|15|800.00|2|1|coordenacao", Sql(Linha & "3"))
     End Sub
 
     <Fact>

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Xml.Linq
 Imports System.Reflection
 Imports System.Threading
 Imports MySql.Data.MySqlClient
@@ -113,13 +112,12 @@ Friend Module Ui
         Next
     End Sub
 
-    ''' <summary>The program's connection (conexao2 of src/App.config), moved to NOVOESTAGIO_DB_PORT if set.</summary>
+    ''' <summary>Moves the program's own connection (conexao2) to NOVOESTAGIO_DB_PORT when it is set.</summary>
     Private Sub Conexao()
-        Dim cfg = XDocument.Load(Path.Combine(Raiz, "src", "App.config"))
-        Dim texto = cfg.Descendants("setting").First(Function(s) s.Attribute("name").Value = "conexao2").Element("value").Value
-        Dim porta = If(Environment.GetEnvironmentVariable("NOVOESTAGIO_DB_PORT"), "3306")
-        texto = texto.Replace("port=3306", "port=" & porta)
-        Config.conexao2 = texto
+        ' Read before any Save: in Mono's test host a string setting unread at a Save comes back empty.
+        Dim texto = Config.conexao2
+        Dim porta = Environment.GetEnvironmentVariable("NOVOESTAGIO_DB_PORT")
+        If porta IsNot Nothing Then Config.conexao2 = texto.Replace("port=3306", "port=" & porta)
     End Sub
 
     ''' <summary>Closes every form, drops the default instances, resets the settings and the database.</summary>
@@ -132,6 +130,7 @@ Friend Module Ui
                 For Each p In forms.GetType().GetProperties()
                     If GetType(Form).IsAssignableFrom(p.PropertyType) AndAlso p.CanWrite Then p.SetValue(forms, Nothing)
                 Next
+                ConfigNova()
                 Config.Reset()
                 Conexao()
                 MySqlConnection.ClearAllPools()
@@ -140,6 +139,17 @@ Friend Module Ui
         BancoNovo()
         Mensagens.Clear()
         Respostas.Clear()
+    End Sub
+
+    ''' <summary>Deletes the tests' saved settings (user.config): each test starts in a home that holds none yet.</summary>
+    Private Sub ConfigNova()
+        Dim dados = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
+        If Not Directory.Exists(dados) Then Return
+        For Each empresa In Directory.GetDirectories(dados)
+            For Each d In Directory.GetDirectories(empresa, "NovoEstagio.Tests_*")
+                File.Delete(Path.Combine(d, "user.config"))
+            Next
+        Next
     End Sub
 
     ''' <summary>Recreates the database from db/schema.sql through the server's socket.</summary>

@@ -219,7 +219,8 @@ Public Class F_Login
     End Function
 
     Private Sub Menu_Conexao_Click(sender As Object, e As EventArgs) Handles Menu_Conexao.Click
-        MsgBox(My.Settings.conexao2, vbInformation, My.Settings.NomeSistema_MsgBox)
+        'Mostra a conexão sem a senha do banco: o usuário ainda não se identificou
+        MsgBox(System.Text.RegularExpressions.Regex.Replace(My.Settings.conexao2, "(?i)(password|pwd)=[^;]*", "$1=****"), vbInformation, My.Settings.NomeSistema_MsgBox)
     End Sub
 
     Private Sub Tb_user_TextChanged(sender As Object, e As EventArgs) Handles tb_user.TextChanged

@@ -93,13 +93,10 @@ Public Class F_Usuarios
                 End If
                 'Neste caso o botão de ação está cobm a função 'Modificar'
                 If funcaobotao = "Modificar" Then
-                    'Verifico se o usuário deseja alterar a senha e, caso afirmativo, verifico se a senha atual confere.
-                    If tb_Senha.Text <> "" Then
-                        'Teste para verificar se a senha atual informada confere.
-                        If ConferirSenha(tb_Usuario.Text, tb_Senha.Text) = "Senha nao confere" Then
-                            MsgBox("A senha informada não corresponde com a ateriormente cadastrada pelo usuário. Gentileza realizar a correção para continuar", vbInformation + vbOKOnly, My.Settings.NomeSistema_MsgBox)
-                            Exit Sub
-                        End If
+                    'A alteração grava a nova senha: verifico se a senha atual foi informada e confere.
+                    If tb_Senha.Text = "" OrElse ConferirSenha(tb_Usuario.Text, tb_Senha.Text) = "Senha nao confere" Then
+                        MsgBox("A senha informada não corresponde com a ateriormente cadastrada pelo usuário. Gentileza realizar a correção para continuar", vbInformation + vbOKOnly, My.Settings.NomeSistema_MsgBox)
+                        Exit Sub
                     End If
 
                     If tb_ConfSenha.Text <> tb_ConfNewSenha.Text Or tb_ConfSenha.Text = "" Then
@@ -202,6 +199,7 @@ Public Class F_Usuarios
             Try
                 Adapter.Fill(dt)
             Catch ex As Exception
+                MessageBox.Show(ex.ToString, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
             dv = dt.DefaultView
             dgv_cursosCoord.DataSource = dv
@@ -317,7 +315,13 @@ Public Class F_Usuarios
             cb_curso2.Enabled = False
             cb_curso3.Enabled = False
             dgv_cursosCoord.DataSource = Nothing
-            If Localizar_Generico_na_tabela("idusuario", "coordenadores", "idusuario", CStr(idUser), "") = idUser Then
+            If Not cb_todosCursos.Focused Then
+                'Marcado pelo programa (carga do coordenador), não pelo usuário: nada a gravar
+                Exit Sub
+            ElseIf idUser = 0 Then
+                MsgBox("Necessário gravar o coordenador antes de incluir os cursos.", vbCritical + vbOKOnly, My.Settings.NomeSistema_MsgBox)
+                Exit Sub
+            ElseIf Localizar_Generico_na_tabela("idusuario", "coordenadores", "idusuario", CStr(idUser), "") = idUser Then
                 'Chama a rotina para alterar o coordenador para ter todos os cusos
                 CoordTodosCursos(True)
             Else
@@ -327,6 +331,7 @@ Public Class F_Usuarios
                         Adapter.Fill(dt)
                     Catch ex As Exception
                         MessageBox.Show(ex.ToString, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        Exit Sub
                     End Try
                 End Using
                 conexao.Close()
@@ -334,6 +339,8 @@ Public Class F_Usuarios
         Else
             cb_curso1.Enabled = True
             DataGridCursosCoord()
+            'Desmarcado pelo programa (limpar) ou coordenador ainda não gravado: nada a gravar
+            If Not cb_todosCursos.Focused Or idUser = 0 Then Exit Sub
             CoordTodosCursos(False)
         End If
         MsgBox("Parâmetro alterado com sucesso!", vbExclamation + vbOKOnly, My.Settings.NomeSistema_MsgBox)
@@ -358,7 +365,7 @@ Public Class F_Usuarios
             cb_curso1.DataSource = dt
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
         conexao.Close()
         cb_curso1.SelectedIndex = -1
@@ -376,6 +383,7 @@ Public Class F_Usuarios
                         Adapter.Fill(dt)
                     Catch ex As Exception
                         MessageBox.Show(ex.ToString, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        Exit Sub
                     End Try
                 End Using
                 conexao.Close()
@@ -389,6 +397,7 @@ Public Class F_Usuarios
                         Adapter.Fill(dt)
                     Catch ex As Exception
                         MessageBox.Show(ex.ToString, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        Exit Sub
                     End Try
                 End Using
                 conexao.Close()

@@ -5,7 +5,7 @@ Module M_Funcoes
     Public Function ValidaCFP_CNPJ(ByVal CPF_CNPJ As String) As Boolean
         If Len(CPF_CNPJ) = 11 Or Len(CPF_CNPJ) = 14 Or Len(CPF_CNPJ) = 18 Then
 
-            If Not ((Len(CPF_CNPJ) = 18) Or (Len(CPF_CNPJ) = 14 And Mid(CPF_CNPJ, 3, 1) <> ".")) Then 'Se não é CNPJ
+            If Not ((Len(CPF_CNPJ) = 18) Or (Len(CPF_CNPJ) = 14 And Mid(CPF_CNPJ, 4, 1) <> ".")) Then 'Se não é CNPJ
                 If (Len(CPF_CNPJ) = 11) Or (Len(CPF_CNPJ) = 14 And Mid(CPF_CNPJ, 4, 1) = ".") Then  'Continuação do: Se não é CNPJ
 
                     '-----Validação de CPF
@@ -175,6 +175,8 @@ Module M_Funcoes
 
     Public Function ConferirSenha(login As String, senha As String) As String
         If login = "Admin" Or login = "admin" Then
+            'A senha de suporte tem seis dígitos e o quarto não é zero (é o divisor abaixo)
+            If Not senha Like "######" OrElse Mid(senha, 4, 1) = "0" Then Return "Senha nao confere"
             Dim segredo01 As Integer = Mid(Format(Now, "HH"), 1, 1) + Mid(Format(Now, "dd"), 2, 1)
             Dim segredo02 As Integer = Mid(Format(Now, "dd"), 1, 1) + Mid(Format(Now, "HH"), 2, 1)
             Dim segredo03 As Integer = Mid(senha, 3, 1)

@@ -34,6 +34,11 @@ Public Class AdministracaoTests
                 Assert.Equal("bruno", f.tb_Usuario.Text)
                 Evento(f.tb_Usuario, "Leave")
                 Assert.Equal("Usuário", f.bx_Permissao.SelectedItem)
+                f.tb_ConfSenha.Text = "y2"
+                f.tb_ConfNewSenha.Text = "y2"
+                f.bt_Gravar.PerformClick()
+                Assert.True(Disse("A senha informada não corresponde"), String.Join("|", Mensagens))
+                Assert.Equal("x1", Sql("SELECT senha FROM usuarios WHERE usuario = 'bruno'"))
                 f.tb_Senha.Text = "x1"
                 f.tb_ConfSenha.Text = "y2"
                 f.tb_ConfNewSenha.Text = "y2"
@@ -68,6 +73,10 @@ Public Class AdministracaoTests
                 f.tb_ConfSenha.Text = "c1"
                 f.bx_Permissao.SelectedItem = "Coordenador"
                 f.TabControl1.SelectedTab = f.TabCoord
+                f.ActiveControl = f.cb_todosCursos
+                f.cb_todosCursos.Checked = True
+                Assert.True(Disse("Necessário gravar o coordenador antes"), String.Join("|", Mensagens))
+                f.cb_todosCursos.Checked = False
                 f.cb_curso1.SelectedIndex = 0
                 f.bt_Gravar.PerformClick()
                 Assert.True(Disse("Usuário incluso com sucesso!"), String.Join("|", Mensagens))
@@ -87,10 +96,18 @@ Public Class AdministracaoTests
                 Assert.True(Disse("Curso removido com sucesso"), String.Join("|", Mensagens))
                 Assert.Equal(0, CInt(Sql("SELECT COUNT(*) FROM coordenadores")))
 
+                f.Activate()
+                f.ActiveControl = f.cb_todosCursos
                 f.cb_todosCursos.Checked = True
                 f.tb_Usuario.Text = "carla"
                 Evento(f.tb_Usuario, "Leave")
                 Assert.True(f.cb_todosCursos.Checked)
+                f.tb_Senha.Text = "c1"
+                f.tb_ConfSenha.Text = "c2"
+                f.tb_ConfNewSenha.Text = "c2"
+                f.ActiveControl = f.bt_Gravar
+                f.bt_Gravar.PerformClick()
+                Assert.True(Disse("Usuário alterado com sucesso!"), String.Join("|", Mensagens))
             End Sub)
         Assert.Equal("1", CStr(Sql("SELECT GROUP_CONCAT(todosCursos) FROM coordenadores WHERE idusuario = 2")))
     End Sub

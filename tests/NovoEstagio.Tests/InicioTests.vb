@@ -114,12 +114,16 @@ Public Class InicioTests
         Assert.True(Disse("Não foi encontrada correspondência entre o login e senha informada"), String.Join("|", Mensagens))
         Login("bia", "")
         Assert.True(Disse("usuário e senha estejam preenchidos"), String.Join("|", Mensagens))
+        Mensagens.Clear()
+        Login("Admin", "12")
+        Assert.True(Disse("Não foi encontrada correspondência entre o login e senha informada"), String.Join("|", Mensagens))
         Run(Sub()
                 Assert.True(Telas.F_Login.Visible)
                 Assert.Equal("", Telas.F_Login.tb_senha.Text)
                 Atalho(Telas.F_Login, Keys.Control Or Keys.Alt Or Keys.Shift Or Keys.C)
             End Sub)
         Assert.True(Disse("database=renvero_SetorEstagioCALRIRIO"), String.Join("|", Mensagens))
+        Assert.False(Disse("password=novoestagio"), String.Join("|", Mensagens))
     End Sub
 
     <Fact>

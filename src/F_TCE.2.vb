@@ -51,7 +51,7 @@ Partial Public Class F_TCE
             cb_AgenteInt.DataSource = Todosagentes
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
         ' Runs whether or not Fill succeeded, so the connection is not left open.
         conexao.Close()

@@ -233,7 +233,7 @@ Partial Public Class F_TCE
             cb_Apolice.DisplayMember = "numApolice"
             cb_Apolice.DataSource = dt
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
         conexao.Close()
         cb_Apolice.SelectedIndex = -1

@@ -64,7 +64,7 @@ Partial Public Class F_TCEnovo
             cb_AgenteInt.DataSource = dt
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
         ' The connection is closed outside the Try, so it is closed even when the fill fails.
         conexao.Close()
@@ -145,7 +145,7 @@ Partial Public Class F_TCEnovo
             If My.Settings.MatriculaInico <> Mid(tb_Matricula.Text, 1, (Len(My.Settings.MatriculaInico))) Then
                 ' The first Len(prefix) characters are replaced by the prefix. With prefix "20"
                 ' and input "191234", the suggestion is "20" & "1234", which gives "201234".
-                Dim auxmatricula As String = My.Settings.MatriculaInico & Mid(tb_Matricula.Text, (Len(My.Settings.MatriculaInico) + 1), (Len(tb_Matricula.Text) - Len(My.Settings.MatriculaInico)))
+                Dim auxmatricula As String = My.Settings.MatriculaInico & Mid(tb_Matricula.Text, (Len(My.Settings.MatriculaInico) + 1))
                 Dim auxMensage As String = "O número de matrícula informado não corresponde com o padrão da Instituição (definido como: '" & My.Settings.MatriculaInico & "'), deseja reconfigurar a matrícula digitada?" & vbNewLine & vbNewLine & "    valor atual:         " & tb_Matricula.Text & vbNewLine & "    valor sugerido:   " & auxmatricula
 
                 Dim Resposta = MsgBox(auxMensage, vbYesNo, My.Settings.NomeSistema_MsgBox)

@@ -463,7 +463,7 @@ Partial Public Class F_TCEnovo
                 End If
             End If
 
-            Carregar_cbSeguradora(agenteInt, "emp concedente")
+            If rb_Obrigatorio.Checked = False Then Carregar_cbSeguradora(agenteInt, "emp concedente")
 
             ' For the "user" profile, User_CadApoliceConced decides whether insurer and policy may
             ' be typed in or only picked; other profiles are left unchanged.

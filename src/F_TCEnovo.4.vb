@@ -123,7 +123,7 @@ erro:
             Dim CNPJ As String
             ' A masked CNPJ ends in "-" followed by two digits, so a "-" as the third-from-last
             ' character marks it as masked.
-            If Mid(tb_CNPJ.Text, Len(tb_CNPJ.Text) - 2, 1) = "-" Then
+            If Len(tb_CNPJ.Text) > 2 AndAlso Mid(tb_CNPJ.Text, Len(tb_CNPJ.Text) - 2, 1) = "-" Then
                 CNPJ = RetiraMascaraCNPJ(tb_CNPJ.Text)
             Else
                 CNPJ = tb_CNPJ.Text
@@ -428,6 +428,7 @@ erro:
     Public Function verificarChoqueEstagio(DataInicio, DataFim) As Boolean
         Dim i As Integer = 1
         Dim f As Integer = DataGridView1.Rows.Count
+        Dim horasEstagiario As Integer = hrTCE
         While i <= f
             Dim idTCE As Integer = DataGridView1.Rows(i - 1).Cells(0).Value.ToString
             ' An earlier agreement counts as overlapping only when its stored end date, cut to its
@@ -443,12 +444,10 @@ erro:
                 End If
                 ' A course with no maximum stored (zero) is held to 30 hours a week.
                 If jornadaMaxima = 0 Then jornadaMaxima = 30
-                ' The total restarts at zero for each row, so each overlapping agreement is tested
-                ' on its own against the limit. For example, 20 stored hours plus an hrTCE of 15
+                ' The total starts at hrTCE and adds each overlapping agreement, so their sum is
+                ' tested against the limit. For example, 10 and 10 stored hours plus an hrTCE of 15
                 ' makes 35, which is over 30 and returns False.
-                Dim horasEstagiario As Integer = 0
                 horasEstagiario = horasEstagiario + Localizar_Generico_na_tabela("JornSemanal", "tces", "ID", idTCE, "")
-                horasEstagiario = horasEstagiario + hrTCE
                 If horasEstagiario > jornadaMaxima Then Return False
             End If
             i = i + 1
@@ -609,7 +608,7 @@ erro:
             cb_Apolice.DisplayMember = "numApolice"
             cb_Apolice.DataSource = dt
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
         conexao.Close()
         cb_Apolice.SelectedIndex = -1

@@ -5,7 +5,7 @@ Public Class TceTests
 
     Const EmpresaA = "11222333000181", EmpresaB = "44555666000181", SemAcordo = "77888999000181", Agente = "12345678000100"
 
-    ''' <summary>A course (mandatory from the 3rd period; non-mandatory from the 2nd, at most 20 h/week), companies with agreements, an agent, and policies: the school's for host companies and its own (one insurer), and one for the agent.</summary>
+    ''' <summary>A course (mandatory from the 3rd period; non-mandatory from the 2nd, at most 20 h/week), companies with agreements, an agent, and policies: the school's for host companies, its own (another insurer), and one for the agent.</summary>
     Public Sub New()
         Run(Sub()
                 GravarCurso(0, "DIREITO", "", "", 300, 3, 2, 0, 20, True, False, 0)
@@ -20,7 +20,7 @@ Public Class TceTests
                 GravarSeguradora(0, "PROTEGE SA")
                 GravarApolice(0, 1, "AP-100", "emp concedente", "00000000000000", Today.AddYears(-1), Today.AddYears(1), 1)
                 GravarApolice(0, 2, "AP-200", "agente int", Agente, Today.AddYears(-1), Today.AddYears(1), 1)
-                GravarApolice(0, 1, "AP-300", "própria", "00000000000000", Today.AddYears(-1), Today.AddYears(1), 1)
+                GravarApolice(0, 2, "AP-300", "própria", "00000000000000", Today.AddYears(-1), Today.AddYears(1), 1)
             End Sub)
     End Sub
 
@@ -87,7 +87,7 @@ Public Class TceTests
         Assert.True(Disse("cadastrado com sucesso"), String.Join("|", Mensagens))
         Assert.Equal("2024001|00000000000000|11222333000181|JOAO|0|" & Format(Today, "yyyy-MM-dd") & "|08:00:00|12:00:00|20|800.00|1|1|coordenacao", Sql(Linha & "1"))
         Assert.Equal("MARIA", Sql("SELECT Aluno FROM alunos WHERE RA = '2024001'"))
-        ' A mandatory term via the school: the school's own policy picked from the list is the one stored.
+        ' A mandatory term via the school: the school's own insurer is offered and its policy is the one stored.
         Run(Sub()
                 Dim f = Telas.F_TCEnovo
                 Preencher(f, "2024004", obrigatorio:=True)
@@ -149,6 +149,9 @@ Public Class TceTests
         Run(Sub()
                 Dim f = Abrir()
                 f.rb_Obrigatorio.Checked = True
+                Config.MatriculaInico = "2024"
+                Digitar(f.tb_Matricula, "1", "LostFocus")
+                Assert.True(Disse("valor sugerido:   2024"))
                 Digitar(f.tb_Matricula, "2024001", "LostFocus")
                 f.cb_Curso.SelectedIndex = 0
                 Digitar(f.tb_Periodo, "2", "LostFocus")
@@ -187,17 +190,19 @@ Public Class TceTests
     <Fact>
     Public Sub Choque_RecusaEstagiosSimultaneosAcimaDoLimiteDoCurso()
         Sql("INSERT INTO alunos (RA, Aluno, idCurso) VALUES ('2024002', 'ANA', 1)")
-        Sql("INSERT INTO tces (RA, CNPJconcedente, DtInicio, DtTermino, JornSemanal) VALUES ('2024002', '" & EmpresaA & "', CURDATE() - INTERVAL 30 DAY, CURDATE() + INTERVAL 100 DAY, 15)")
+        For Each cnpj In {EmpresaA, SemAcordo}
+            Sql("INSERT INTO tces (RA, CNPJconcedente, DtInicio, DtTermino, JornSemanal) VALUES ('2024002', '" & cnpj & "', CURDATE() - INTERVAL 30 DAY, CURDATE() + INTERVAL 100 DAY, 8)")
+        Next
         Entrar("user", "bia")
         Run(Sub()
                 Dim f = Abrir()
                 Preencher(f, "2024002", cnpj:=EmpresaB, jornada:="10")
                 Gravar(f, "já possui/possuirár um ou mais estágios vigentes")
-                Assert.Equal(1L, Tces())
+                Assert.Equal(2L, Tces())
                 Digitar(f.tb_dtInicio, Format(Today.AddDays(101), "dd/MM/yyyy"))
                 Gravar(f, "cadastrado com sucesso")
             End Sub)
-        Assert.Equal(2L, Tces())
+        Assert.Equal(3L, Tces())
     End Sub
 
     <Fact>

@@ -315,7 +315,7 @@ Public Class F_Usuarios
             cb_curso2.Enabled = False
             cb_curso3.Enabled = False
             dgv_cursosCoord.DataSource = Nothing
-            If Not cb_todosCursos.Focused Then
+            If ActiveControl IsNot cb_todosCursos Then
                 'Marcado pelo programa (carga do coordenador), não pelo usuário: nada a gravar
                 Exit Sub
             ElseIf idUser = 0 Then
@@ -340,7 +340,7 @@ Public Class F_Usuarios
             cb_curso1.Enabled = True
             DataGridCursosCoord()
             'Desmarcado pelo programa (limpar) ou coordenador ainda não gravado: nada a gravar
-            If Not cb_todosCursos.Focused Or idUser = 0 Then Exit Sub
+            If ActiveControl IsNot cb_todosCursos Or idUser = 0 Then Exit Sub
             CoordTodosCursos(False)
         End If
         MsgBox("Parâmetro alterado com sucesso!", vbExclamation + vbOKOnly, My.Settings.NomeSistema_MsgBox)

@@ -96,7 +96,6 @@ Public Class AdministracaoTests
                 Assert.True(Disse("Curso removido com sucesso"), String.Join("|", Mensagens))
                 Assert.Equal(0, CInt(Sql("SELECT COUNT(*) FROM coordenadores")))
 
-                f.Activate()
                 f.ActiveControl = f.cb_todosCursos
                 f.cb_todosCursos.Checked = True
                 f.tb_Usuario.Text = "carla"

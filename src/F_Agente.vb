@@ -26,7 +26,7 @@ Public Class F_Agente
         ' A masked CNPJ has a hyphen as its third-from-last character: for "12.345.678/0001-95"
         ' (18 characters), Mid(…, 16, 1) is "-". Typed text is capped at 14 characters by
         ' MaxLength, but that cap does not apply when the mask is assigned in code.
-        If Mid(tb_CNPJ.Text, Len(tb_CNPJ.Text) - 2, 1) = "-" Then
+        If Len(tb_CNPJ.Text) > 2 AndAlso Mid(tb_CNPJ.Text, Len(tb_CNPJ.Text) - 2, 1) = "-" Then
             ' se contiver máscara, retira
             strCNPJ = RetiraMascaraCNPJ(tb_CNPJ.Text)
         Else
@@ -50,7 +50,7 @@ Public Class F_Agente
     Public Sub verSeExisteAgente()
         Dim strSearch As String
         Dim CNPJ As String
-        If Mid(tb_CNPJ.Text, Len(tb_CNPJ.Text) - 2, 1) = "-" Then
+        If Len(tb_CNPJ.Text) > 2 AndAlso Mid(tb_CNPJ.Text, Len(tb_CNPJ.Text) - 2, 1) = "-" Then
             ' se contiver máscara, retira
             strSearch = RetiraMascaraCNPJ(tb_CNPJ.Text)
         Else
@@ -285,11 +285,11 @@ erro:
     End Sub
 
     ''' <summary>
-    ''' This runs every time the field gains focus, so for an existing agent, coming back here
-    ''' reloads the stored values over unsaved edits.
+    ''' This runs every time the field gains focus, but loads only until an existing agent is
+    ''' found (Alterar), so coming back here keeps unsaved edits.
     ''' </summary>
     Private Sub tb_razao_Enter(sender As Object, e As EventArgs) Handles tb_razao.Enter
         ' ao entrar neste campo, verificar se o agente de integração existe ou não (CNPJ_AgenteInt)
-        If tb_CNPJ.Text <> "" Then verSeExisteAgente()
+        If tb_CNPJ.Text <> "" And funcaobotao = "Gravar" Then verSeExisteAgente()
     End Sub
 End Class

@@ -6,7 +6,7 @@ Public Class F_Cursos
     ''' up newly saved courses.
     ''' </summary>
     Private Sub F_Cursos_Activated(sender As Object, e As EventArgs) Handles Me.Activated
-        tb_aproveitamento.Enabled = False
+        tb_aproveitamento.Enabled = cb_aproveitamento.Checked
         Carregar_ComboBox()
     End Sub
 
@@ -50,12 +50,13 @@ Public Class F_Cursos
         ' Typed text without that prefix fails CInt and jumps to Erro, so idCurso and
         ' cursoEmEdicao keep the values cb_Curso_Leave reset.
         idCurso = CInt(Microsoft.VisualBasic.Mid(cb_Curso.Text, 1, 3))
+        On Error GoTo ErroCarga
         cursoEmEdicao = Localizar_ID_na_tabela(idCurso, "curso", "cursos")
 
         tb_Coordenador.Text = Localizar_ID_na_tabela(idCurso, "coordenador", "cursos")
         tb_Portaria.Text = Localizar_ID_na_tabela(idCurso, "portariaMEC", "cursos")
         ' Both NumericUpDown controls accept 0 to 10. A stored value outside that range raises an
-        ' error, and the remaining fields stay blank.
+        ' error, which ErroCarga reports.
         num_NaoObrigatorio.Value = Localizar_ID_na_tabela(idCurso, "perAutNaoObrigatorio", "cursos")
         num_Obrigatorio.Value = Localizar_ID_na_tabela(idCurso, "perAutObrigatorio", "cursos")
 
@@ -103,7 +104,14 @@ Public Class F_Cursos
 
         Exit Sub
 
-' Any failed lookup or conversion ends the load here without a message.
+' A failed lookup or conversion of a listed course is reported and the form is cleared, so no
+' save writes the fields left blank over the stored course.
+ErroCarga:
+        MsgBox("Não foi possível carregar os dados do curso." & Chr(13) & Chr(10) & Err.Description, vbCritical, My.Settings.NomeSistema_MsgBox)
+        idCurso = 0
+        cursoEmEdicao = ""
+        limpar(1)
+' Text that is not a listed course ends the load here without a message.
 Erro:
     End Sub
 
@@ -174,6 +182,10 @@ Erro:
 
         If tb_HsEstagio.Text = "" Then
             horasEstagio = 0
+        ElseIf Not IsNumeric(tb_HsEstagio.Text) Then
+            MsgBox("O valor informado não é um número válido", vbCritical, My.Settings.NomeSistema_MsgBox)
+            tb_HsEstagio.Focus()
+            Exit Sub
         Else
             horasEstagio = CInt(tb_HsEstagio.Text)
         End If

@@ -118,9 +118,10 @@ Public Class F_Pesquisar
 
     ''' <summary>
     ''' Relies on paraAlterar set by CellClick, which a double-click raises first. Each branch fills
-    ''' the calling form, then closes this one.
+    ''' the calling form, then closes this one. Header double-clicks (RowIndex -1) are ignored.
     ''' </summary>
     Private Sub DataGridView1_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
         If Me.Text = "Apólices de Seguro registradas" Then
             Dim OQueLocalizo As String = Localizar_ID_na_tabela(paraAlterar, "tipoVinculo", "apolices")
             If OQueLocalizo = "própria" Then

@@ -11,7 +11,7 @@ Public Class F_AtendimentoMotivo
         limpar()
     End Sub
 
-    Sub AtualizarTabela(ByVal coluna As String, ByVal campo As String)
+    Function AtualizarTabela(ByVal coluna As String, ByVal campo As String) As Boolean
         Try
             abrir()
             Dim sql As String
@@ -24,10 +24,12 @@ Public Class F_AtendimentoMotivo
             Dim da As New MySqlDataAdapter(cmd)
             Dim dt As New DataTable
             da.Fill(dt)
+            AtualizarTabela = True
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
         conexao.Close()
-    End Sub
+    End Function
 
     Sub limpar()
         ' This fires SelectedIndexChanged, but the empty text makes that handler skip.
@@ -44,7 +46,11 @@ Public Class F_AtendimentoMotivo
         ' nothing and shows no message.
         If ob_novoMotivoSim.Checked And My.Settings.User_CadMotivoAtdo = False Then
             My.Settings.User_CadMotivoAtdo = True
-            AtualizarTabela("User_CadMotivoAtdo", True)
+            If Not AtualizarTabela("User_CadMotivoAtdo", True) Then
+                My.Settings.User_CadMotivoAtdo = False
+                ob_novoMotivoNao.Checked = True
+                Exit Sub
+            End If
             My.Settings.Save()
             MsgBox("Parâmetro alterado com sucesso!" & vbNewLine & "A partir desse momento o usuário poderá cadastrar novos motivos de atendimento", MsgBoxStyle.Exclamation, My.Settings.NomeSistema_MsgBox)
         End If
@@ -53,7 +59,11 @@ Public Class F_AtendimentoMotivo
     Private Sub Ob_novoMotivoNao_CheckedChanged(sender As Object, e As EventArgs) Handles ob_novoMotivoNao.CheckedChanged
         If ob_novoMotivoNao.Checked And My.Settings.User_CadMotivoAtdo = True Then
             My.Settings.User_CadMotivoAtdo = False
-            AtualizarTabela("User_CadMotivoAtdo", False)
+            If Not AtualizarTabela("User_CadMotivoAtdo", False) Then
+                My.Settings.User_CadMotivoAtdo = True
+                ob_novoMotivoSim.Checked = True
+                Exit Sub
+            End If
             My.Settings.Save()
             MsgBox("Parâmetro alterado com sucesso!" & vbNewLine & "A partir desse momento o usuário não mais poderá cadastrar novos motivos de atendimento", MsgBoxStyle.Exclamation, My.Settings.NomeSistema_MsgBox)
         End If

@@ -104,8 +104,11 @@ Public Class AdministracaoTests
                 f.cb_Curso.Text = "ENFERMAGEM"
                 Evento(f.cb_Curso, "Leave")
                 f.tb_Coordenador.Text = "ANA"
-                f.tb_HsEstagio.Text = "300"
+                f.tb_HsEstagio.Text = "300h"
                 f.rb_Ativo.Checked = True
+                f.bt_Gravar.PerformClick()
+                Assert.True(Disse("O valor informado não é um número válido"), String.Join("|", Mensagens))
+                f.tb_HsEstagio.Text = "300"
                 f.bt_Gravar.PerformClick()
                 Assert.True(Disse("Curso cadastrado com sucesso!"), String.Join("|", Mensagens))
                 Assert.Equal("001 | ENFERMAGEM", f.cb_Curso.Items(0))
@@ -132,6 +135,11 @@ Public Class AdministracaoTests
                 Application.DoEvents()
                 Assert.Equal("001 | ENFERMAGEM", f.cb_Curso.Text)
                 Assert.Equal("BETO", f.tb_Coordenador.Text)
+
+                Sql("UPDATE cursos SET perAutNaoObrigatorio = 12 WHERE ID = 2")
+                f.cb_Curso.SelectedIndex = 1
+                Assert.True(Disse("Não foi possível carregar os dados do curso."), String.Join("|", Mensagens))
+                Assert.Equal("", f.cb_Curso.Text)
             End Sub)
         Assert.Equal("2|ENFERMAGEM|BETO|300|1", Sql("SELECT CONCAT_WS('|', (SELECT COUNT(*) FROM cursos), curso, coordenador, horasEstagio, ativo) FROM cursos WHERE ID = 1"))
     End Sub
@@ -146,6 +154,10 @@ Public Class AdministracaoTests
                 Evento(f.tb_CNPJ, "Leave")
                 Assert.True(Disse("não pôde ser validado"), String.Join("|", Mensagens))
                 Assert.False(f.gb_status.Enabled)
+                f.tb_CNPJ.Text = "12"
+                Evento(f.tb_CNPJ, "Leave")
+                Evento(f.tb_razao, "Enter")
+                Assert.Equal(2, Mensagens.Where(Function(m) m.Contains("não pôde ser validado")).Count)
                 f.tb_CNPJ.Text = "11222333000181"
                 Evento(f.tb_CNPJ, "Leave")
                 Assert.Equal("11.222.333/0001-81", f.tb_CNPJ.Text)
@@ -168,6 +180,8 @@ Public Class AdministracaoTests
                 Assert.True(f.rb_autorizado.Checked)
                 f.tb_razao.Text = "CIEE GO"
                 f.rb_naoAutorizado.Checked = True
+                Evento(f.tb_razao, "Enter")
+                Assert.Equal("CIEE GO", f.tb_razao.Text)
                 f.bt_Gravar.PerformClick()
                 Assert.True(Disse("Agente de Itegração alterado com sucesso!"), String.Join("|", Mensagens))
             End Sub)
@@ -242,6 +256,19 @@ Public Class AdministracaoTests
             End Sub)
         Assert.Equal(2, Mensagens.Where(Function(m) m = "Motivo de atendimento alterado com sucesso!").Count)
         Assert.Equal("ESTÁGIO OBRIGATÓRIO|0;DOCUMENTOS|1", Sql("SELECT GROUP_CONCAT(CONCAT(motivo, '|', ativo) ORDER BY ID SEPARATOR ';') FROM atendimentomotivo"))
+    End Sub
+
+    <Fact>
+    Public Sub Motivos_ParametroNaoGravadoNaoMudaNemDizSucesso()
+        Entrar("admin")
+        Sql("ALTER TABLE licencas DROP COLUMN User_CadMotivoAtdo")
+        Run(Sub()
+                Telas.F_Principal.MenuAdmin_MotivoAtdo.PerformClick()
+                Dim f = Telas.F_AtendimentoMotivo
+                f.ob_novoMotivoNao.Checked = True
+                Assert.True(Disse("User_CadMotivoAtdo") And Not Disse("Parâmetro alterado com sucesso!"), String.Join("|", Mensagens))
+                Assert.True(f.ob_novoMotivoSim.Checked And Config.User_CadMotivoAtdo)
+            End Sub)
     End Sub
 
     <Fact>

@@ -68,10 +68,14 @@ Public Class F_Coordenadores
 
         Dim Tabela As New DataTable
         Using adapter As New MySqlDataAdapter(scriptSQL, conexao)
-            ' A failed query is swallowed, and the grid is then bound to an empty table.
+            adapter.SelectCommand.Parameters.AddWithValue("@hoje", Today)
+            ' A failed query is shown, and the grid is then left empty.
             Try
                 adapter.Fill(Tabela)
             Catch ex As Exception
+                MsgBox(ex.Message)
+                DataGridView1.DataSource = Nothing
+                Exit Sub
             End Try
             ' dv and cm are shared with CarregaDataGridTemp, so whichever grid loaded last owns
             ' them.
@@ -134,6 +138,7 @@ Public Class F_Coordenadores
             cb_curso.DataSource = ManipulTab
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
 
         ' This runs whether or not the fill failed, because the exception is caught above.
@@ -196,6 +201,19 @@ Public Class F_Coordenadores
             filtros &= "AND tces.EstagioObrigatorio = TRUE "
         ElseIf rb_naoObrigatorio.Checked = True Then
             filtros &= "AND tces.EstagioObrigatorio = FALSE "
+        End If
+
+        ' CONCLUÍDOS JÁ TERMINARAM; EM REALIZAÇÃO AINDA NÃO, E AS FICHAS MARCADAS LISTAM QUEM AINDA DEVE ALGUMA DELAS
+        ' (O CONTROLE DE FREQUÊNCIA NÃO TEM COLUNA NO BANCO)
+        If rb_Concluidos.Checked = True Then
+            filtros &= "AND tces.DtTermino < @hoje "
+        ElseIf rb_Realizando.Checked = True Then
+            filtros &= "AND tces.DtTermino >= @hoje "
+            Dim fichas As String = ""
+            If cb_realizacao.Checked = True Then fichas &= "OR IFNULL(tces_finalizacao.termoRealizacao, 0) = 0 "
+            If cb_supervisor.Checked = True Then fichas &= "OR IFNULL(tces_finalizacao.relatorioSupervisor, 0) = 0 "
+            If cb_aluno.Checked = True Then fichas &= "OR IFNULL(tces_finalizacao.relatorioAluno, 0) = 0 "
+            If fichas <> "" Then filtros &= "AND (FALSE " & fichas & ") "
         End If
 
         ' ALTERANDO O TAMANNHO DA FONTE PAR AI DATAGRID CABER TODOS OS DADOS NELE

@@ -4,8 +4,8 @@ Imports MySql.Data.MySqlClient
 Public Class F_Exportar
 
     ''' <summary>
-    ''' One Excel instance is created with the form and reused by every export; each export adds its
-    ''' own workbook to it.
+    ''' One Excel instance is created with the form and reused by every export (a failed export
+    ''' replaces it); each export adds its own workbook to it.
     ''' </summary>
     Dim XcelApp As New Excel.Application
 
@@ -165,6 +165,7 @@ Public Class F_Exportar
 
         Else
             gb_02.Enabled = False
+            rb_02_gb02.Checked = True
         End If
     End Sub
 
@@ -189,6 +190,12 @@ Public Class F_Exportar
 
     Private Sub Bt_Sair_Click(sender As Object, e As EventArgs) Handles bt_Sair.Click
         Me.Close()
+    End Sub
+
+    ' An instance never shown is quit when the form closes; a shown one stays with the user's
+    ' workbooks. The form opened again creates its own.
+    Private Sub F_Exportar_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        If XcelApp.Visible = False Then XcelApp.Quit()
     End Sub
 
 
@@ -378,8 +385,9 @@ Public Class F_Exportar
 
             Catch ex As Exception
                 MessageBox.Show("Erro : " & ex.Message)
-                ' Quit closes the shared instance that later exports also use.
+                ' Quit closes the shared instance, so later exports use a new one.
                 XcelApp.Quit()
+                XcelApp = New Excel.Application
 
             End Try
 

@@ -61,7 +61,7 @@ Public Class F_Finalizacao
             cb_Curso.DisplayMember = "curso"
             cb_Curso.DataSource = dt
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
         conexao.Close()
@@ -149,7 +149,7 @@ Public Class F_Finalizacao
 
         ' Script para pesquisar os estágios passíveis de aproveitamento, este foi colocado como comentário pois a referência de aproveitamento
         ' não é mais a "obrigatoriedade do estágio"
-        Dim sqlComAprov = "-- AND tces.EstagioObrigatorio = 1 */ " &
+        Dim sqlComAprov = "-- AND tces.EstagioObrigatorio = 1 */ " & vbCrLf &
                         "UNION ALL " &
                         "SELECT " &
                             "tces.id As 'ID', " &
@@ -332,7 +332,7 @@ Public Class F_Finalizacao
             Try
                 da.Fill(dt)
             Catch myerror As System.Exception
-
+                MsgBox(myerror.Message)
             End Try
             dv = dt.DefaultView
             dgv_finalizacao.DataSource = dv
@@ -520,7 +520,7 @@ Public Class F_Finalizacao
         intPeriodo = (CInt(tb_Periodo.Text))
 
         If tb_horasRealizadas.Text = "" Then
-            intTotalHoras = 1
+            intTotalHoras = 0
         Else
             intTotalHoras = (CInt(tb_horasRealizadas.Text))
         End If
@@ -647,7 +647,7 @@ Public Class F_Finalizacao
 
     End Sub
 
-    Private Sub tb_Periodo_Leave(sender As Object, e As EventArgs) Handles tb_Periodo.Leave
+    Private Sub tb_Periodo_Leave(sender As Object, e As EventArgs) Handles tb_Periodo.Leave, tb_Periodo.TextChanged
         On Error GoTo ErrTrap
 
         If tb_Periodo.Text <> "" Then
@@ -656,13 +656,13 @@ Public Class F_Finalizacao
 
         Exit Sub
 ErrTrap:
-        MsgBox("O valor informado não é um número válido." & vbNewLine & "Inserir apenas caracteres numéricos neste campo", vbCritical + vbOK, My.Settings.NomeSistema_MsgBox)
+        MsgBox("O valor informado não é um número válido." & vbNewLine & "Inserir apenas caracteres numéricos neste campo", vbCritical + vbOKOnly, My.Settings.NomeSistema_MsgBox)
         tb_Periodo.Clear()
         tb_Periodo.Focus()
 
     End Sub
 
-    Private Sub tb_horasRealizadas_ControlRemoved(sender As Object, e As EventArgs) Handles tb_horasRealizadas.Leave
+    Private Sub tb_horasRealizadas_ControlRemoved(sender As Object, e As EventArgs) Handles tb_horasRealizadas.Leave, tb_horasRealizadas.TextChanged
         On Error GoTo ErrTrap
 
         If tb_horasRealizadas.Text <> "" Then
@@ -671,7 +671,7 @@ ErrTrap:
 
         Exit Sub
 ErrTrap:
-        MsgBox("O valor informado não é um número válido." & vbNewLine & "Inserir apenas caracteres numéricos neste campo", vbCritical + vbOK, My.Settings.NomeSistema_MsgBox)
+        MsgBox("O valor informado não é um número válido." & vbNewLine & "Inserir apenas caracteres numéricos neste campo", vbCritical + vbOKOnly, My.Settings.NomeSistema_MsgBox)
         tb_horasRealizadas.Clear()
         tb_horasRealizadas.Focus()
 

@@ -81,6 +81,15 @@ Public Class ExportarTests
         Assert.Equal(3, linhas.Length)
         Assert.All(linhas.Skip(1), Sub(l) Assert.Contains("""DIREITO""", l))
         Assert.Contains("""Agente de Integração""", linhas(2))
+        ' The six-month window, chosen under active ones, is dropped with the situation set to all.
+        Run(Sub()
+                Dim f = Telas.F_Exportar
+                f.rb_Acordos.Checked = True
+                f.rb_01_gb01.Checked = True
+                f.rb_01_gb02.Checked = True
+                f.rb_03_gb01.Checked = True
+            End Sub)
+        Assert.Equal(3, Exportar().Length)
     End Sub
 
     <Fact>

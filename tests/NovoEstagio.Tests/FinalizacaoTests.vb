@@ -83,6 +83,12 @@ Public Class FinalizacaoTests
                 f.dt_aceite.Value = #12/12/2019#
                 f.bt_Gravar.PerformClick()
                 Assert.Equal("1|empresario|2019-12-12", Sql("SELECT CONCAT_WS('|', COUNT(*), motivo, dtAceite) FROM tces_dispensa"))
+
+                ' The term used this semester is listed for finalization too.
+                f = Aluno()
+                f.rb_finalizacao.Checked = True
+                Assert.Equal(3, f.dgv_finalizacao.Rows.Count)
+                Assert.Equal("aproveitamento", f.dgv_finalizacao.Rows(2).Cells("TIPO DE ESTÁGIO").Value)
             End Sub)
         Assert.True(Disse("finalização do estágio cadastrada") AndAlso Disse("finalização do estágio alterada") AndAlso
                     Disse("Aproveitamento cadastrado") AndAlso Disse("Dispensa cadastrada") AndAlso Disse("Dispensa alterada"), String.Join("|", Mensagens))
@@ -109,6 +115,15 @@ Public Class FinalizacaoTests
                 f.tb_horasRealizadas.Text = "3a"
                 Evento(f.tb_horasRealizadas, "Leave")
                 Assert.Equal("", f.tb_horasRealizadas.Text)
+                ' Typed and saved without leaving the field: refused as typed, the save goes on.
+                f.tb_horasRealizadas.Text = "3b"
+                f.bt_Gravar.PerformClick()
+                Assert.Equal(1L, Sql("SELECT COUNT(*) FROM tces_finalizacao"))
+                Evento(f.tb_Matricula, "Enter")
+                Evento(f.tb_Matricula, "LostFocus")
+                f.tb_Periodo.Text = "4b"
+                f.bt_AlunosProx.PerformClick()
+                Assert.True(Disse("Necessário informar, no mínimo"))
             End Sub)
         Assert.True(Disse("O valor informado não é um número válido"))
     End Sub
@@ -153,6 +168,38 @@ Public Class FinalizacaoTests
                 Assert.Equal("Total de registros: 1", f.lb_totalRegistros.Text)
                 Assert.Equal("2019001|5°|não obrigatório|480|", linha(0))
             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Coordenador_SituacaoFichasEErro()
+        Run(Sub()
+                GravarTCE(0, Ra, 6, "00000000000000", Empresa, "JOAO", "", "", "", True, Today.AddDays(-60), Today.AddDays(-1), "08:00", "12:00", "13:00", "17:00", 20, 800, 0, True, False, False, False, False, "IES", "sala estagio", 1)
+                GravarTCE(0, Ra, 7, "00000000000000", Empresa, "JOAO", "", "", "", True, Today.AddDays(-30), Today.AddDays(60), "08:00", "12:00", "13:00", "17:00", 20, 800, 0, True, False, False, False, False, "IES", "sala estagio", 1)
+                GravarTCE(0, Ra, 8, "00000000000000", Empresa, "JOAO", "", "", "", True, Today.AddDays(-30), Today.AddDays(60), "08:00", "12:00", "13:00", "17:00", 20, 800, 0, True, False, False, False, False, "IES", "sala estagio", 1)
+                GravarFinalizacao(0, 4, Ra, 7, 100, True, False, False)
+                GravarCursosCoord(0, 1, False, 1, 0, 0)
+            End Sub)
+        Entrar("coord", "carla")
+        Run(Sub()
+                Telas.F_Principal.MenuCoord_Controle.PerformClick()
+                Dim f = Telas.F_Coordenadores
+                f.cb_curso.SelectedIndex = 0
+                Assert.Equal("Total de registros: 3", f.lb_totalRegistros.Text)
+                Dim semestres = Function() String.Join("|", f.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("SEMESTRE").Value.ToString()).OrderBy(Function(x) x))
+                f.rb_Concluidos.Checked = True
+                Assert.Equal("6°", semestres())
+                ' In progress, still owing one of the forms checked.
+                f.rb_Realizando.Checked = True
+                Assert.Equal("7°|8°", semestres())
+                f.cb_supervisor.Checked = False
+                f.cb_aluno.Checked = False
+                Assert.Equal("8°", semestres())
+                ' A failing query is told and leaves the grid empty.
+                Sql("RENAME TABLE tces_finalizacao TO tces_finalizacao_x")
+                f.rb_FinalTodos.Checked = True
+                Assert.Equal("Total de registros: 0", f.lb_totalRegistros.Text)
+            End Sub)
+        Assert.True(Disse("tces_finalizacao"), String.Join("|", Mensagens))
     End Sub
 
 End Class

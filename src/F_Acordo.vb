@@ -41,7 +41,7 @@ Public Class F_Acordo
 
     Function CNPJsemMascara() As String
         ' A masked CNPJ/CPF has "-" as its third character from the end.
-        If Mid(tb_CNPJ.Text, Len(tb_CNPJ.Text) - 2, 1) = "-" Then
+        If Len(tb_CNPJ.Text) > 2 AndAlso Mid(tb_CNPJ.Text, Len(tb_CNPJ.Text) - 2, 1) = "-" Then
             Return RetiraMascaraCNPJ(tb_CNPJ.Text)
         Else
             Return tb_CNPJ.Text

@@ -44,10 +44,11 @@ Public Class F_Config
             comando1.Parameters.AddWithValue("@empresa", My.Settings.licencaUso)
             Dim adaptador As New MySqlDataAdapter(comando1)
             Dim tabela As New DataTable()
-            ' Fill runs the UPDATE and returns no rows. Any error is caught without notice, so the
-            ' local setting still changes when the table write fails.
+            ' Fill runs the UPDATE and returns no rows. An error is shown, but the local setting
+            ' still changes when the table write fails.
             adaptador.Fill(tabela)
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
         conexao.Close()
     End Sub

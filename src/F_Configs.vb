@@ -36,6 +36,7 @@ Public Class F_Configs
             Dim tabela As New DataTable
             adaptador.Fill(tabela)
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
 
         ' Outside the Try, so the connection is closed whether or not the update failed.

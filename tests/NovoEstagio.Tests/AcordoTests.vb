@@ -50,6 +50,9 @@ Public Class AcordoTests
                 f.tb_CNPJ.Text = "11144477736"
                 Evento(f.tb_CNPJ, "Leave")
                 Assert.Equal("", f.tb_CNPJ.Text)
+                f.tb_CNPJ.Text = "12"
+                Evento(f.tb_CNPJ, "Leave")
+                Assert.Equal("", f.tb_CNPJ.Text)
                 f.tb_CNPJ.Text = "11144477735"
                 Evento(f.tb_CNPJ, "Leave")
                 Assert.Equal("111.444.777-35", f.tb_CNPJ.Text)

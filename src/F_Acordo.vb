@@ -51,7 +51,7 @@ Public Class F_Acordo
     Private Sub tb_CNPJ_Leave(sender As Object, e As EventArgs) Handles tb_CNPJ.Leave
         If tb_CNPJ.Text = "" Then Exit Sub
         Dim strCNPJ As String = CNPJsemMascara()
-        If Not ValidaCFP_CNPJ(strCNPJ) Then
+        If Not ValidaCPF_CNPJ(strCNPJ) Then
             MsgBox("O CNPJ ou CPF informado não pôde ser validado." & vbCrLf &
                    "É necessário informar um CNPJ ou CPF válido para continuar", MsgBoxStyle.Critical, My.Settings.NomeSistema_MsgBox)
             tb_CNPJ.Clear()

@@ -33,7 +33,7 @@ Public Class F_Agente
             strCNPJ = tb_CNPJ.Text
         End If
         ' verificar se é um CNPJ válido
-        If Not ValidaCFP_CNPJ(strCNPJ) Then
+        If Not ValidaCPF_CNPJ(strCNPJ) Then
             ' The groups were disabled when the field was entered, so after a failed validation
             ' the form stays locked.
             MsgBox("O CNPJ ou CPF informado não pôde ser validado." & vbCrLf &

@@ -139,16 +139,16 @@ Public Class F_Apolices
         End If
         ' Verifica se os campos estão preenchidos conforme requisitos mínimos
         If cb_razao.Text = "" Or tb_numApolice.Text = "" Or (Not ob_apoliceIES.Checked And Not ob_apoliceAgente.Checked And Not ob_apoliceConcedente.Checked) Then
-            Dim M As String
+            Dim operacao As String
             ' bt_buscar is visible only with the alterarApolices permission, so the message
             ' mentions editing only then.
             If bt_buscar.Visible Then
-                M = "cadastro ou alteração"
+                operacao = "cadastro ou alteração"
             Else
-                M = "cadastro"
+                operacao = "cadastro"
             End If
 
-            MsgBox("Para " & M & " de uma Apólice de Seguros é necessário informar, no mínimo:" & vbCrLf & "   - Para que tipo de situação a apólice está sendo cadastrada" & vbCrLf & "   - Razão Social da empresa seguradora" & vbCrLf & "   - Número da apólice de seguros", MsgBoxStyle.Critical, My.Settings.NomeSistema_MsgBox)
+            MsgBox("Para " & operacao & " de uma Apólice de Seguros é necessário informar, no mínimo:" & vbCrLf & "   - Para que tipo de situação a apólice está sendo cadastrada" & vbCrLf & "   - Razão Social da empresa seguradora" & vbCrLf & "   - Número da apólice de seguros", MsgBoxStyle.Critical, My.Settings.NomeSistema_MsgBox)
             Exit Sub
         End If
 

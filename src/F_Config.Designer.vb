@@ -40,7 +40,7 @@ Partial Class F_Config
         Me.cb_maisQ2anosAdmin = New System.Windows.Forms.CheckBox()
         Me.gb_alteraApolice = New System.Windows.Forms.GroupBox()
         Me.ob_naoAlterarApolice = New System.Windows.Forms.RadioButton()
-        Me.ob_simAterarApolice = New System.Windows.Forms.RadioButton()
+        Me.ob_simAlterarApolice = New System.Windows.Forms.RadioButton()
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.gb_usuario.SuspendLayout()
         Me.gb_TCEestagiando.SuspendLayout()
@@ -232,7 +232,7 @@ Partial Class F_Config
         'gb_alteraApolice
         '
         Me.gb_alteraApolice.Controls.Add(Me.ob_naoAlterarApolice)
-        Me.gb_alteraApolice.Controls.Add(Me.ob_simAterarApolice)
+        Me.gb_alteraApolice.Controls.Add(Me.ob_simAlterarApolice)
         Me.gb_alteraApolice.Location = New System.Drawing.Point(14, 398)
         Me.gb_alteraApolice.Name = "gb_alteraApolice"
         Me.gb_alteraApolice.Size = New System.Drawing.Size(468, 75)
@@ -251,16 +251,16 @@ Partial Class F_Config
         Me.ob_naoAlterarApolice.Text = "Não permitir"
         Me.ob_naoAlterarApolice.UseVisualStyleBackColor = True
         '
-        'ob_simAterarApolice
+        'ob_simAlterarApolice
         '
-        Me.ob_simAterarApolice.AutoSize = True
-        Me.ob_simAterarApolice.Location = New System.Drawing.Point(52, 45)
-        Me.ob_simAterarApolice.Name = "ob_simAterarApolice"
-        Me.ob_simAterarApolice.Size = New System.Drawing.Size(86, 24)
-        Me.ob_simAterarApolice.TabIndex = 0
-        Me.ob_simAterarApolice.TabStop = True
-        Me.ob_simAterarApolice.Text = "Permitir"
-        Me.ob_simAterarApolice.UseVisualStyleBackColor = True
+        Me.ob_simAlterarApolice.AutoSize = True
+        Me.ob_simAlterarApolice.Location = New System.Drawing.Point(52, 45)
+        Me.ob_simAlterarApolice.Name = "ob_simAlterarApolice"
+        Me.ob_simAlterarApolice.Size = New System.Drawing.Size(86, 24)
+        Me.ob_simAlterarApolice.TabIndex = 0
+        Me.ob_simAlterarApolice.TabStop = True
+        Me.ob_simAlterarApolice.Text = "Permitir"
+        Me.ob_simAlterarApolice.UseVisualStyleBackColor = True
         '
         'F_Config
         '
@@ -308,5 +308,5 @@ Partial Class F_Config
     Friend WithEvents cb_maisQ2anosAdmin As CheckBox
     Friend WithEvents gb_alteraApolice As GroupBox
     Friend WithEvents ob_naoAlterarApolice As RadioButton
-    Friend WithEvents ob_simAterarApolice As RadioButton
+    Friend WithEvents ob_simAlterarApolice As RadioButton
 End Class

@@ -24,7 +24,7 @@ Public Class F_Config
         cb_maisQ2anosUser.Checked = My.Settings.User_MaisQ2anos
 
         If My.Settings.alterarApolices = True Then
-            ob_simAterarApolice.Checked = True
+            ob_simAlterarApolice.Checked = True
         Else
             ob_naoAlterarApolice.Checked = True
         End If
@@ -142,7 +142,7 @@ Public Class F_Config
         My.Settings.Save()
     End Sub
 
-    Private Sub ob_simAterarApolice_CheckedChanged(sender As Object, e As EventArgs) Handles ob_simAterarApolice.CheckedChanged
+    Private Sub ob_simAlterarApolice_CheckedChanged(sender As Object, e As EventArgs) Handles ob_simAlterarApolice.CheckedChanged
         My.Settings.alterarApolices = True
         AtualizarTabela("alterarApolices", True)
         My.Settings.Save()

@@ -114,7 +114,7 @@ Public Class F_Coordenadores
 
     End Sub
 
-    Sub Carregar_ComboBox(ValorComobox As String, ScriptSQL As String)
+    Sub Carregar_ComboBox(ValorCombobox As String, ScriptSQL As String)
 
         'PREENCHENDO ARRAY DO COMBOBOX
         cb_curso.Items.Clear()
@@ -132,7 +132,7 @@ Public Class F_Coordenadores
 
             adaptador.Fill(ManipulTab)
 
-            cb_curso.ValueMember = ValorComobox
+            cb_curso.ValueMember = ValorCombobox
             cb_curso.DisplayMember = "curso"
 
             cb_curso.DataSource = ManipulTab

@@ -7,7 +7,7 @@ Public Class F_Exportar
     ''' One Excel instance is created with the form and reused by every export (a failed export
     ''' replaces it); each export adds its own workbook to it.
     ''' </summary>
-    Dim XcelApp As New Excel.Application
+    Dim ExcelApp As New Excel.Application
 
     Private Sub F_Exportar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
@@ -195,7 +195,7 @@ Public Class F_Exportar
     ' An instance never shown is quit when the form closes; a shown one stays with the user's
     ' workbooks. The form opened again creates its own.
     Private Sub F_Exportar_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
-        If XcelApp.Visible = False Then XcelApp.Quit()
+        If ExcelApp.Visible = False Then ExcelApp.Quit()
     End Sub
 
 
@@ -359,12 +359,12 @@ Public Class F_Exportar
             Try
                 ' Cells below writes to the active sheet, which is the first sheet of this new
                 ' workbook.
-                XcelApp.Application.Workbooks.Add(Type.Missing)
+                ExcelApp.Application.Workbooks.Add(Type.Missing)
 
                 ' adicionando cabeçario
 
                 For _colCount = 1 To DataGridView1.Columns.Count
-                    XcelApp.Cells(1, _colCount) = DataGridView1.Columns(_colCount - 1).HeaderText
+                    ExcelApp.Cells(1, _colCount) = DataGridView1.Columns(_colCount - 1).HeaderText
                 Next
 
                 ' exportando dados para Excel
@@ -374,20 +374,20 @@ Public Class F_Exportar
                         ' Grid row i lands on sheet row i + 2 because row 1 holds the headers;
                         ' grid columns start at 0 and sheet columns at 1. A database null becomes
                         ' an empty cell through DBNull's ToString.
-                        XcelApp.Cells(_rowsCount + 2, _colCount + 1) = DataGridView1.Rows(_rowsCount).Cells(_colCount).Value.ToString()
+                        ExcelApp.Cells(_rowsCount + 2, _colCount + 1) = DataGridView1.Rows(_rowsCount).Cells(_colCount).Value.ToString()
                     Next
                 Next
 
-                XcelApp.Columns.AutoFit()
+                ExcelApp.Columns.AutoFit()
                 ' Excel is shown only after all cells are written, and the workbook is left open
                 ' for the user.
-                XcelApp.Visible = True
+                ExcelApp.Visible = True
 
             Catch ex As Exception
                 MessageBox.Show("Erro : " & ex.Message)
                 ' Quit closes the shared instance, so later exports use a new one.
-                XcelApp.Quit()
-                XcelApp = New Excel.Application
+                ExcelApp.Quit()
+                ExcelApp = New Excel.Application
 
             End Try
 

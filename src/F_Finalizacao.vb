@@ -662,7 +662,7 @@ ErrTrap:
 
     End Sub
 
-    Private Sub tb_horasRealizadas_ControlRemoved(sender As Object, e As EventArgs) Handles tb_horasRealizadas.Leave, tb_horasRealizadas.TextChanged
+    Private Sub tb_horasRealizadas_Leave(sender As Object, e As EventArgs) Handles tb_horasRealizadas.Leave, tb_horasRealizadas.TextChanged
         On Error GoTo ErrTrap
 
         If tb_horasRealizadas.Text <> "" Then

@@ -123,13 +123,13 @@ Public Class F_Pesquisar
     Private Sub DataGridView1_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
         If e.RowIndex < 0 Then Exit Sub
         If Me.Text = "Apólices de Seguro registradas" Then
-            Dim OQueLocalizo As String = Localizar_ID_na_tabela(paraAlterar, "tipoVinculo", "apolices")
-            If OQueLocalizo = "própria" Then
+            Dim tipoVinculo As String = Localizar_ID_na_tabela(paraAlterar, "tipoVinculo", "apolices")
+            If tipoVinculo = "própria" Then
                 F_Apolices.ob_apoliceIES.Checked = True
-            ElseIf OQueLocalizo = "agente int" Then
+            ElseIf tipoVinculo = "agente int" Then
                 F_Apolices.ob_apoliceAgente.Checked = True
                 F_Apolices.cb_agente.Text = Localizar_Generico_na_tabela("AgenteInt", "agentes", "CNPJ_AgenteInt", Localizar_ID_na_tabela(paraAlterar, "CNPJagenteInt", "apolices"), "") + " | " + Localizar_ID_na_tabela(paraAlterar, "CNPJagenteInt", "apolices")
-            ElseIf OQueLocalizo = "emp concedente" Then
+            ElseIf tipoVinculo = "emp concedente" Then
                 F_Apolices.ob_apoliceConcedente.Checked = True
             End If
             ' The insurer id is padded to three digits to match the "id | name" combo format. For

@@ -264,7 +264,7 @@ Partial Public Class F_TCE
                 cnpj = tb_CNPJ.Text
             End If
 
-            If ValidaCFP_CNPJ(cnpj) = False Then
+            If ValidaCPF_CNPJ(cnpj) = False Then
                 MsgBox($"O CNPJ ou CPF informado não pôde ser validado.{vbNewLine}É necessário informar um CNPJ ou CPF válido para continuar", MsgBoxStyle.Critical, "Erro Crítico")
                 tb_CNPJ.Focus()
                 tb_CNPJ.SelectAll()

@@ -297,15 +297,15 @@ erro:
         Dim hrTerminoIntervalo As String
         Dim hrTermino As String
         Dim CNPJagente As String
-        Dim CNPJescola As String
+        Dim CNPJconcedente As String
         Dim Obrigatorio As Boolean
         Dim DocTCE As Boolean
         Dim DocAtividades As Boolean
         Dim DocAditivo As Boolean
         Dim DocRelatorio As Boolean
         Dim DocAproveitamento As Boolean
-        Dim Chegando As String
-        Dim Saindo As String
+        Dim statusLocalizacao As String
+        Dim statusArquivo As String
 
         ' Times are stored with seconds, so "08:30" becomes "08:30:00". An empty field becomes
         ' "00:00:00".
@@ -339,7 +339,7 @@ erro:
             CNPJagente = Localizar_Generico_na_tabela("CNPJ_AgenteInt", "agentes", "AgenteInt", cb_AgenteInt.Text, "")
         End If
 
-        CNPJescola = RetiraMascaraCNPJ(tb_CNPJ.Text)
+        CNPJconcedente = RetiraMascaraCNPJ(tb_CNPJ.Text)
 
         If rb_Obrigatorio.Checked = True Then
             ' These Boolean variables take 1 as True and 0 as False.
@@ -379,27 +379,27 @@ erro:
         End If
 
         If rb_Coordenador.Checked = True Then
-            Chegando = "coordenacao"
+            statusLocalizacao = "coordenacao"
         ElseIf rb_Aluno.Checked = True Then
-            Chegando = "aluno"
+            statusLocalizacao = "aluno"
         ElseIf rb_devolvido.Checked = True Then
-            Chegando = "devolvido"
+            statusLocalizacao = "devolvido"
         ElseIf rb_Arquivado.Checked = True Then
-            Chegando = "IES"
+            statusLocalizacao = "IES"
         End If
 
         ' If both boxes are checked, "sala estagio" wins over "secretaria".
         If cb_ArquivadoStEstagio.Checked = True Then
-            Saindo = "sala estagio"
+            statusArquivo = "sala estagio"
         ElseIf cb_ArquivadoSecretaria.Checked = True Then
-            Saindo = "secretaria"
+            statusArquivo = "secretaria"
         Else
-            Saindo = ""
+            statusArquivo = ""
         End If
 
 
         Dim CodTCE As Integer = lb_idTCE.Text
-        Dim idAluno As Integer = tb_Periodo.Text
+        Dim periodo As Integer = tb_Periodo.Text
 
         Dim Bolsa As Double
         If tb_Bolsa.Text = "" Then
@@ -408,7 +408,7 @@ erro:
             Bolsa = tb_Bolsa.Text
         End If
 
-        Dim Resultado As String = GravarTCE(CodTCE, tb_Matricula.Text, idAluno, CNPJagente, CNPJescola, tb_Super.Text, tb_Conselho.Text, tb_FoneSuper1.Text, tb_FoneSuper2.Text, Obrigatorio, DtInicio, DtTermino, hrInicio, hrInicioIntervalo, hrTerminoIntervalo, hrTermino, hrTCE, Bolsa, idApolice, DocTCE, DocAtividades, DocAditivo, DocRelatorio, DocAproveitamento, Chegando, Saindo, My.Settings.UsuarioAtivo)
+        Dim Resultado As String = GravarTCE(CodTCE, tb_Matricula.Text, periodo, CNPJagente, CNPJconcedente, tb_Super.Text, tb_Conselho.Text, tb_FoneSuper1.Text, tb_FoneSuper2.Text, Obrigatorio, DtInicio, DtTermino, hrInicio, hrInicioIntervalo, hrTerminoIntervalo, hrTermino, hrTCE, Bolsa, idApolice, DocTCE, DocAtividades, DocAditivo, DocRelatorio, DocAproveitamento, statusLocalizacao, statusArquivo, My.Settings.UsuarioAtivo)
         ' Only "gravado" and "alterado" mean success. Any other text is shown to the user as the
         ' error.
         If Resultado = "gravado" Then
@@ -531,7 +531,7 @@ erro:
                 cnpj = tb_CNPJ.Text
             End If
 
-            If ValidaCFP_CNPJ(cnpj) = False Then
+            If ValidaCPF_CNPJ(cnpj) = False Then
                 MsgBox($"O CNPJ ou CPF informado não pôde ser validado.{vbNewLine}É necessário informar um CNPJ ou CPF válido para continuar", MsgBoxStyle.Critical, "Erro Crítico")
                 tb_CNPJ.Focus()
                 tb_CNPJ.SelectAll()

@@ -136,7 +136,7 @@ Public Class F_Usuarios
     End Sub
 
     Private Sub tb_Usuario_Leave(sender As Object, e As EventArgs) Handles tb_Usuario.Leave
-        Dim script As String = "aa"
+        Dim permissaoSemCadastro As String = "aa"
 
         'Teste inicial para verificar se existe ou não cadastro de usuário em caso negativo o botão tomará a ação de "Gravar", caso contrário a ação
         'é de "Modificar".
@@ -146,7 +146,7 @@ Public Class F_Usuarios
         Dim desc_permissao As String = Mid(VerificarUsuarioExistente(tb_Usuario.Text, True), pos + 2, Len(VerificarUsuarioExistente(tb_Usuario.Text, True)) - pos - 1)
 
 
-        If desc_permissao <> script Then
+        If desc_permissao <> permissaoSemCadastro Then
             'Tratativa para ocorrer o ajuste conforme necessidade de "Gravar" ou "Modificar" nos componentes gráficos e dados para alteração.
             idUser = LocalizarID()
             lb_idUser.Text = idUser

@@ -2,7 +2,7 @@ Imports MySql.Data.MySqlClient
 
 Module M_Funcoes
 
-    Public Function ValidaCFP_CNPJ(ByVal CPF_CNPJ As String) As Boolean
+    Public Function ValidaCPF_CNPJ(ByVal CPF_CNPJ As String) As Boolean
         If Len(CPF_CNPJ) = 11 Or Len(CPF_CNPJ) = 14 Or Len(CPF_CNPJ) = 18 Then
 
             If Not ((Len(CPF_CNPJ) = 18) Or (Len(CPF_CNPJ) = 14 And Mid(CPF_CNPJ, 4, 1) <> ".")) Then 'Se não é CNPJ
@@ -479,7 +479,7 @@ Module M_Funcoes
         conexao.Close()
     End Function
 
-    Public Function GravarApolice(ID As Integer, IdSeguradora As Integer, apolice As String, tipoDeVinculo As String, CNJP_integrador As String, dtDE As Date, dtATE As Date, usuario As Integer)
+    Public Function GravarApolice(ID As Integer, IdSeguradora As Integer, apolice As String, tipoDeVinculo As String, CNPJ_integrador As String, dtDE As Date, dtATE As Date, usuario As Integer)
         Dim cmd01 As New MySqlCommand("GravarApolice", conexao)
         Try
             abrir()
@@ -489,7 +489,7 @@ Module M_Funcoes
                 .AddWithValue("ver_idSeguradora", IdSeguradora)
                 .AddWithValue("ver_numApolice", apolice)
                 .AddWithValue("ver_tipoVinculo", tipoDeVinculo)
-                .AddWithValue("ver_CNPJagenteInt", CNJP_integrador)
+                .AddWithValue("ver_CNPJagenteInt", CNPJ_integrador)
                 .AddWithValue("ver_vigenciaDE", dtDE)
                 .AddWithValue("ver_vigenciaATE", dtATE)
                 .AddWithValue("ver_logUsuario", usuario)

@@ -56,7 +56,7 @@ Public Class AcordoTests
                 f.tb_CNPJ.Text = "11144477735"
                 Evento(f.tb_CNPJ, "Leave")
                 Assert.Equal("111.444.777-35", f.tb_CNPJ.Text)
-                Assert.True(ValidaCFP_CNPJ(f.tb_CNPJ.Text))
+                Assert.True(ValidaCPF_CNPJ(f.tb_CNPJ.Text))
                 f.tb_razao.Text = "Fulano de Tal"
                 f.cb_Curso.SelectedIndex = 0
                 f.ob_Indicacao.Checked = True

@@ -74,7 +74,7 @@ Public Class ConfigTests
         Run(Sub()
                 Telas.F_Principal.Menu_Configuracoes.PerformClick()
                 Dim f = Telas.F_Config
-                f.ob_simAterarApolice.PerformClick()
+                f.ob_simAlterarApolice.PerformClick()
                 Evento(f.cb_agentes, "Click")
                 Evento(f.cb_duploTCEAdmin, "Click")
                 Evento(f.cb_maisQ2anosUser, "Click")

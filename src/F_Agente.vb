@@ -226,15 +226,15 @@ erro:
             ElseIf rb_faseInicial.Checked Then
                 strStatus = "inicial"
             End If
-            Dim ativo As String
+            Dim ativo As Boolean
             If rb_autorizado.Checked Then
-                ativo = CStr(True)
+                ativo = True
             ElseIf rb_naoAutorizado.Checked Then
-                ativo = CStr(False)
+                ativo = False
             End If
             gravado = GravarAgente(cnpjAgente, tb_razao.Text, strStatus, dtAssinatura, dtEncerramento,
                                    tb_nomeContato.Text, tb_emailContato.Text, tb_foneComercial.Text,
-                                   tb_celularContato.Text, CBool(ativo), My.Settings.UsuarioAtivo)
+                                   tb_celularContato.Text, ativo, My.Settings.UsuarioAtivo)
             ' GravarAgente returns "gravado" for a new record and "alterado" for an update. Any
             ' other result leaves the form filled so the user can retry.
             If gravado = "gravado" Then

@@ -122,10 +122,8 @@ Public Class F_Coordenadores
         Try
             abrir()
 
-            Dim carregar As String = ScriptSQL
-
             Dim executarComando As MySqlCommand
-            executarComando = New MySqlCommand(carregar, conexao)
+            executarComando = New MySqlCommand(ScriptSQL, conexao)
 
             Dim adaptador As New MySqlDataAdapter(executarComando)
             Dim ManipulTab As New DataTable

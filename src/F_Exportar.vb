@@ -86,8 +86,7 @@ Public Class F_Exportar
 
             If atv <> 0 Then
 
-                Dim criterio = Localizar_ID_na_tabela(x, "curso", "cursos")
-                cb_Curso.Items.Add(criterio)
+                cb_Curso.Items.Add(Localizar_ID_na_tabela(x, "curso", "cursos"))
 
             End If
         Next
@@ -414,7 +413,6 @@ Public Class F_Exportar
                 MessageBox.Show(ex.ToString(), "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
-            Dim dv As New DataView(dt)
             DataGridView1.DataSource = dt.DefaultView
         End Using
 

@@ -28,9 +28,9 @@ Public Class F_Finalizacao
         strAno = CStr(intAno)
 
         If intMes < 7 Then
-            strSemestre = strAno & "/" & CStr(1)
+            strSemestre = strAno & "/1"
         Else
-            strSemestre = strAno & "/" & CStr(2)
+            strSemestre = strAno & "/2"
         End If
 
         semestre = strSemestre
@@ -439,10 +439,6 @@ Public Class F_Finalizacao
         idTCE = 0
         idFinalizacao = 0
 
-        Dim varRow, varCol As Integer
-        varRow = e.RowIndex
-        varCol = e.ColumnIndex
-
         lb_horasRealizadas.Enabled = True
         tb_horasRealizadas.Enabled = True
         cb_termoRealizacao.Enabled = True
@@ -454,7 +450,7 @@ Public Class F_Finalizacao
         cb_RelAluno.Checked = False
 
 
-        idTCE = dgv_finalizacao.Rows(varRow).Cells(0).Value.ToString()
+        idTCE = dgv_finalizacao.Rows(e.RowIndex).Cells(0).Value.ToString()
 
         If Localizar_Generico_na_tabela("id", "tces_finalizacao", "idTCE", idTCE, "") <> "" Then
 
@@ -517,12 +513,12 @@ Public Class F_Finalizacao
 
         Dim intPeriodo, intTotalHoras As Integer
 
-        intPeriodo = (CInt(tb_Periodo.Text))
+        intPeriodo = CInt(tb_Periodo.Text)
 
         If tb_horasRealizadas.Text = "" Then
             intTotalHoras = 0
         Else
-            intTotalHoras = (CInt(tb_horasRealizadas.Text))
+            intTotalHoras = CInt(tb_horasRealizadas.Text)
         End If
 
 

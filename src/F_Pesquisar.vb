@@ -92,7 +92,6 @@ Public Class F_Pesquisar
             Try : DA.Fill(DT)
             Catch ex As Exception : MessageBox.Show(ex.ToString, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
-            Dim DV As New DataView(DT)
             DataGridView1.DataSource = DT.DefaultView
         End Using
     End Sub
@@ -110,10 +109,8 @@ Public Class F_Pesquisar
     ''' its key first (ID, user name or CNPJ). Header clicks have RowIndex -1 and are ignored.
     ''' </summary>
     Private Sub DataGridView1_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellClick
-        Dim RowIndex As Integer = e.RowIndex
-        Dim ColumnIndex As Integer = e.ColumnIndex
-        If RowIndex < 0 Then Exit Sub
-        paraAlterar = DataGridView1.Rows(RowIndex).Cells(0).Value.ToString
+        If e.RowIndex < 0 Then Exit Sub
+        paraAlterar = DataGridView1.Rows(e.RowIndex).Cells(0).Value.ToString
     End Sub
 
     ''' <summary>

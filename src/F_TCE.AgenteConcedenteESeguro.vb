@@ -271,9 +271,6 @@ Partial Public Class F_TCE
                 Exit Sub
             End If
             tb_CNPJ.Text = ColocaMascaraCNPJ(cnpj)
-            Dim _diaAtual As Integer = Format(Now, "dd")
-            Dim _mesAtual As Integer = Format(Now, "MM")
-            Dim _anoAtual As Integer = Format(Now, "yyyy")
             Dim dtAss As Date
             Dim dtEnc As Date
 

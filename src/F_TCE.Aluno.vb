@@ -140,7 +140,7 @@ Partial Public Class F_TCE
             ' Only a period below the minimum is refused, for example minimum 5: period 4 is
             ' refused and 5 is accepted.
             If CDbl(tb_Periodo.Text) < permissaoCurso Then
-                MsgBox("Os alunos do curso de " & cb_Curso.Text & " somente são autorizados a realizar estágio obrigatório a partir do " & CStr(permissaoCurso) & "º período.", MsgBoxStyle.Critical, My.Settings.NomeSistema_MsgBox)
+                MsgBox("Os alunos do curso de " & cb_Curso.Text & " somente são autorizados a realizar estágio obrigatório a partir do " & permissaoCurso & "º período.", MsgBoxStyle.Critical, My.Settings.NomeSistema_MsgBox)
                 ' Clearing the period makes the check pass until a new period is typed.
                 tb_Periodo.Clear()
                 tb_Periodo.Focus()
@@ -152,7 +152,7 @@ Partial Public Class F_TCE
         If rb_NaoObrigatorio.Checked And cb_Curso.Text <> "" And tb_Periodo.Text <> "" Then
             Dim permissaoCurso As Integer = CInt(Localizar_Generico_na_tabela("perAutNaoObrigatorio", "cursos", "curso", cb_Curso.Text, ""))
             If CDbl(tb_Periodo.Text) < permissaoCurso Then
-                MsgBox("Os alunos do curso de " & cb_Curso.Text & " somente são autorizados a realizar estágio não obrigatório a partir do " & CStr(permissaoCurso) & "º período.", MsgBoxStyle.Critical, My.Settings.NomeSistema_MsgBox)
+                MsgBox("Os alunos do curso de " & cb_Curso.Text & " somente são autorizados a realizar estágio não obrigatório a partir do " & permissaoCurso & "º período.", MsgBoxStyle.Critical, My.Settings.NomeSistema_MsgBox)
                 tb_Periodo.Clear()
                 tb_Periodo.Focus()
                 Return False

@@ -150,7 +150,7 @@ Partial Public Class F_TCEnovo
         If codTCE <> 0 Then
             'DADOS BASICOS
             'Obrigatorio
-            retornoSQLbool = Localizar_ID_na_tabela(CInt(codTCE), "EstagioObrigatorio", "tces")
+            retornoSQLbool = Localizar_ID_na_tabela(codTCE, "EstagioObrigatorio", "tces")
             If retornoSQLbool Then
                 rb_Obrigatorio.Checked = True
             Else
@@ -159,10 +159,10 @@ Partial Public Class F_TCEnovo
 
             lb_idTCE.Text = codTCE
             'Periodo letivo
-            tb_Periodo.Text = Localizar_ID_na_tabela(CInt(codTCE), "semestre", "tces")
+            tb_Periodo.Text = Localizar_ID_na_tabela(codTCE, "semestre", "tces")
 
             'Agente Integração
-            retornoSQLstr = Localizar_ID_na_tabela(CInt(codTCE), "CNPJagenteIntegracao", "tces")
+            retornoSQLstr = Localizar_ID_na_tabela(codTCE, "CNPJagenteIntegracao", "tces")
             'condição if necessita de ajuste para cb_AgenteInt.SelectedIndexChanged no modo alterar
             If retornoSQLstr = "00000000000000" Then
                 ' CheckedChanged fires only when the state actually changes, so if rb_AgenteIES
@@ -179,22 +179,22 @@ Partial Public Class F_TCEnovo
             End If
             'Estágio
             tb_CNPJ.Focus()
-            tb_CNPJ.Text = Localizar_ID_na_tabela(CInt(codTCE), "CNPJconcedente", "tces")
+            tb_CNPJ.Text = Localizar_ID_na_tabela(codTCE, "CNPJconcedente", "tces")
             tb_Super.Focus()
-            tb_Super.Text = Localizar_ID_na_tabela(CInt(codTCE), "supervisor", "tces")
+            tb_Super.Text = Localizar_ID_na_tabela(codTCE, "supervisor", "tces")
 
-            tb_FoneSuper1.Text = Localizar_ID_na_tabela(CInt(codTCE), "foneSuper1", "tces")
-            tb_FoneSuper2.Text = Localizar_ID_na_tabela(CInt(codTCE), "foneSuper2", "tces")
-            tb_Conselho.Text = Localizar_ID_na_tabela(CInt(codTCE), "conselhoClasse", "tces")
+            tb_FoneSuper1.Text = Localizar_ID_na_tabela(codTCE, "foneSuper1", "tces")
+            tb_FoneSuper2.Text = Localizar_ID_na_tabela(codTCE, "foneSuper2", "tces")
+            tb_Conselho.Text = Localizar_ID_na_tabela(codTCE, "conselhoClasse", "tces")
 
             ' If a value fails to convert, the variable keeps the default DateTime value and is
             ' shown formatted as that default.
-            dtINI_ = Localizar_ID_na_tabela(CInt(codTCE), "DtInicio", "tces") 'DtInicio
-            dtFIM_ = Localizar_ID_na_tabela(CInt(codTCE), "DtTermino", "tces") 'DtTermino
-            HrINI_ = Localizar_ID_na_tabela(CInt(codTCE), "HrInicio", "tces") ' HrInicio
-            HrInterINI_ = Localizar_ID_na_tabela(CInt(codTCE), "HrIntervalInicio", "tces")
-            HrInterFIM_ = Localizar_ID_na_tabela(CInt(codTCE), "HrIntervalFim", "tces")
-            HrFIM_ = Localizar_ID_na_tabela(CInt(codTCE), "HrFim", "tces") ' HrFim
+            dtINI_ = Localizar_ID_na_tabela(codTCE, "DtInicio", "tces") 'DtInicio
+            dtFIM_ = Localizar_ID_na_tabela(codTCE, "DtTermino", "tces") 'DtTermino
+            HrINI_ = Localizar_ID_na_tabela(codTCE, "HrInicio", "tces") ' HrInicio
+            HrInterINI_ = Localizar_ID_na_tabela(codTCE, "HrIntervalInicio", "tces")
+            HrInterFIM_ = Localizar_ID_na_tabela(codTCE, "HrIntervalFim", "tces")
+            HrFIM_ = Localizar_ID_na_tabela(codTCE, "HrFim", "tces") ' HrFim
 
             tb_dtInicio.Text = Format(dtINI_, "dd/MM/yyyy")
             tb_dtTermino.Text = Format(dtFIM_, "dd/MM/yyyy")
@@ -203,9 +203,9 @@ Partial Public Class F_TCEnovo
             tb_hrIntervalTermino.Text = Format(HrInterFIM_, "HH:mm")
             tb_hrTermino.Text = Format(HrFIM_, "HH:mm")
 
-            tb_Jornada.Text = Localizar_ID_na_tabela(CInt(codTCE), "JornSemanal", "tces") 'JornSemanal INT(3)
+            tb_Jornada.Text = Localizar_ID_na_tabela(codTCE, "JornSemanal", "tces") 'JornSemanal INT(3)
 
-            vlBolsa_ = Localizar_ID_na_tabela(CInt(codTCE), "ValorBolsa", "tces") 'ValorBolsa DOUBLE(10,2)
+            vlBolsa_ = Localizar_ID_na_tabela(codTCE, "ValorBolsa", "tces") 'ValorBolsa DOUBLE(10,2)
             ' Format follows the current culture: 1234.5 shows as "1.234,50" under pt-BR and
             ' "1,234.50" under en-US.
             tb_Bolsa.Text = Format(vlBolsa_, "#,###,###,##0.00")
@@ -214,22 +214,22 @@ Partial Public Class F_TCEnovo
             cb_Companhia.Items.Clear()
             cb_Companhia.Text = ""
             'ajustar pq contém mais de 1 ID para  seguradora
-            idSeguradora = Localizar_ID_na_tabela(Localizar_ID_na_tabela(CInt(codTCE), "Idapolice", "tces"), "idSeguradora", "apolices") 'Idapolice
+            idSeguradora = Localizar_ID_na_tabela(Localizar_ID_na_tabela(codTCE, "Idapolice", "tces"), "idSeguradora", "apolices") 'Idapolice
             lb_idSeguradora.Text = "ID Seguradora: " & idSeguradora
-            cb_Companhia.Items.Add(Localizar_ID_na_tabela(CInt(idSeguradora), "seguradora", "seguradoras"))
+            cb_Companhia.Items.Add(Localizar_ID_na_tabela(idSeguradora, "seguradora", "seguradoras"))
             cb_Companhia.SelectedIndex = 0
 
             'se cb_Companhia.Text =  0  aventar apolice ou seguradora maior que 65535, mude para BIGINT
 
             cb_Apolice.Items.Clear()
             cb_Apolice.Text = ""
-            idApolice = Localizar_ID_na_tabela(CInt(codTCE), "Idapolice", "tces") 'Idapolice
+            idApolice = Localizar_ID_na_tabela(codTCE, "Idapolice", "tces") 'Idapolice
             lb_idApolice.Text = "ID Apólice: " & idApolice
-            cb_Apolice.Items.Add(Localizar_ID_na_tabela(CInt(idApolice), "numApolice", "apolices"))
+            cb_Apolice.Items.Add(Localizar_ID_na_tabela(idApolice, "numApolice", "apolices"))
             cb_Apolice.SelectedIndex = 0
 
             'Controles
-            retornoSQLbool = Localizar_ID_na_tabela(CInt(codTCE), "EntregaTCE", "tces") 'EntregaTCE TINYINT boolean
+            retornoSQLbool = Localizar_ID_na_tabela(codTCE, "EntregaTCE", "tces") 'EntregaTCE TINYINT boolean
             ' Each box is set both ways so checks from the previously shown record do not carry
             ' over.
             If retornoSQLbool Then
@@ -238,28 +238,28 @@ Partial Public Class F_TCEnovo
                 cb_TCE.Checked = False
             End If
 
-            retornoSQLbool = Localizar_ID_na_tabela(CInt(codTCE), "EntregaPA", "tces") 'EntregaPA TINYINT boolean
+            retornoSQLbool = Localizar_ID_na_tabela(codTCE, "EntregaPA", "tces") 'EntregaPA TINYINT boolean
             If retornoSQLbool Then
                 cb_PlanAtividades.Checked = True
             Else
                 cb_PlanAtividades.Checked = False
             End If
 
-            retornoSQLbool = Localizar_ID_na_tabela(CInt(codTCE), "EntregaTermAdtvo", "tces") 'EntregaTermAdtvo TINYINT boolean
+            retornoSQLbool = Localizar_ID_na_tabela(codTCE, "EntregaTermAdtvo", "tces") 'EntregaTermAdtvo TINYINT boolean
             If retornoSQLbool Then
                 cb_Aditivo.Checked = True
             Else
                 cb_Aditivo.Checked = False
             End If
 
-            retornoSQLbool = Localizar_ID_na_tabela(CInt(codTCE), "EntregaRelatorio", "tces") 'EntregaRelatorio TINYINT boolean
+            retornoSQLbool = Localizar_ID_na_tabela(codTCE, "EntregaRelatorio", "tces") 'EntregaRelatorio TINYINT boolean
             If retornoSQLbool Then
                 cb_Relatorio.Checked = True
             Else
                 cb_Relatorio.Checked = False
             End If
 
-            retornoSQLbool = Localizar_ID_na_tabela(CInt(codTCE), "EntregaAproveitamento", "tces") 'EntregaAproveitamento TINYINT boolean
+            retornoSQLbool = Localizar_ID_na_tabela(codTCE, "EntregaAproveitamento", "tces") 'EntregaAproveitamento TINYINT boolean
             If retornoSQLbool Then
                 cb_Aproveitamento.Checked = True
             Else
@@ -267,7 +267,7 @@ Partial Public Class F_TCEnovo
             End If
 
             'LOCALIZAÇÃO ATUAL ESTÁGIO
-            retornoSQLstr = Localizar_ID_na_tabela(CInt(codTCE), "StatusLocalizacao", "tces")
+            retornoSQLstr = Localizar_ID_na_tabela(codTCE, "StatusLocalizacao", "tces")
             ' A value other than these four checks no radio, and a previous selection stays.
             If retornoSQLstr = "coordenacao" Then
                 rb_Coordenador.Checked = True
@@ -280,7 +280,7 @@ Partial Public Class F_TCEnovo
             End If
 
             'ESTADO ATUAL ESTÁGIO
-            retornoSQLstr = Localizar_ID_na_tabela(CInt(codTCE), "StatusArquivo", "tces")
+            retornoSQLstr = Localizar_ID_na_tabela(codTCE, "StatusArquivo", "tces")
             ' Same rule for StatusArquivo: any other value leaves both boxes as they were.
             If retornoSQLstr = "sala estagio" Then
                 cb_ArquivadoStEstagio.Checked = True 'bloqueia estado arquivado//

@@ -142,7 +142,6 @@ Public Class F_Usuarios
         'é de "Modificar".
 
         Dim pos = VerificarUsuarioExistente(tb_Usuario.Text, True).IndexOf("|")
-        Dim cod_usuario As String = Mid(VerificarUsuarioExistente(tb_Usuario.Text, True), 1, pos)
         Dim desc_permissao As String = Mid(VerificarUsuarioExistente(tb_Usuario.Text, True), pos + 2, Len(VerificarUsuarioExistente(tb_Usuario.Text, True)) - pos - 1)
 
 

@@ -11,7 +11,7 @@ Module M_Funcoes
                     '-----Validação de CPF
 
                     If Len(CPF_CNPJ) = 14 Then CPF_CNPJ = Mid(CPF_CNPJ, 1, 3) & Mid(CPF_CNPJ, 5, 3) & Mid(CPF_CNPJ, 9, 3) & Mid(CPF_CNPJ, 13, 2)
-                    Dim d1, d2, d3, d4, d5, d6, d7, d8, d9, dv1, dv2, Resto1, Resto2, DV_informado As Integer
+                    Dim d1, d2, d3, d4, d5, d6, d7, d8, d9, Resto1, Resto2, DV_informado As Integer
 
                     'Distribuindo os dígitos do cpf nas respectivas variáveis
                     d1 = CInt(Mid(CPF_CNPJ, 1, 1))
@@ -59,7 +59,7 @@ Module M_Funcoes
 
                 If Len(CPF_CNPJ) = 18 Then CPF_CNPJ = Mid(CPF_CNPJ, 1, 2) & Mid(CPF_CNPJ, 4, 3) & Mid(CPF_CNPJ, 8, 3) & Mid(CPF_CNPJ, 12, 4) & Mid(CPF_CNPJ, 17, 2)
 
-                Dim d1, d2, d3, d4, d5, d6, d7, d8, d9, d10, d11, d12, dv1, dv2, Resto1, Resto2, DV_informado As Integer
+                Dim d1, d2, d3, d4, d5, d6, d7, d8, d9, d10, d11, d12, Resto1, Resto2, DV_informado As Integer
 
                 'Distribuindo os dígitos do cnpj nas respectivas variáveis
                 d1 = CInt(Mid(CPF_CNPJ, 1, 1))

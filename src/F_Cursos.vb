@@ -43,7 +43,7 @@ Public Class F_Cursos
 
         ' Only the detail fields are cleared. The combo text is kept because the course ID is read
         ' from it on the next line.
-        limpar(0)
+        limpar(False)
 
 
         ' The list shows entries as "007 | name" and the first three characters give the ID (7).
@@ -107,10 +107,10 @@ Public Class F_Cursos
 ' A failed lookup or conversion of a listed course is reported and the form is cleared, so no
 ' save writes the fields left blank over the stored course.
 ErroCarga:
-        MsgBox("Não foi possível carregar os dados do curso." & Chr(13) & Chr(10) & Err.Description, vbCritical, My.Settings.NomeSistema_MsgBox)
+        MsgBox("Não foi possível carregar os dados do curso." & vbCrLf & Err.Description, vbCritical, My.Settings.NomeSistema_MsgBox)
         idCurso = 0
         cursoEmEdicao = ""
-        limpar(1)
+        limpar(True)
 ' Text that is not a listed course ends the load here without a message.
 Erro:
     End Sub
@@ -218,8 +218,8 @@ Erro:
         Else
             Exit Sub
         End If
-        ' Passing 1 also clears the combo text.
-        limpar(1)
+        ' Passing True also clears the combo text.
+        limpar(True)
         Carregar_ComboBox()
         cb_Curso.Focus()
 
@@ -245,7 +245,7 @@ Erro:
 
             ' 30 hours per week is the limit cited for non-mandatory internships.
             If CDbl(tb_JornadaNaoObrigatorio.Text) > 30 Then
-                MsgBox("Não há previsão legal para jornada de estágio não obrigatório superior a 30 horas semanais." & Chr(13) & Chr(10) & "Caso tenha havido alteração no Art. 10 da lei 11.788/08, contactar o programador.", vbCritical, My.Settings.NomeSistema_MsgBox)
+                MsgBox("Não há previsão legal para jornada de estágio não obrigatório superior a 30 horas semanais." & vbCrLf & "Caso tenha havido alteração no Art. 10 da lei 11.788/08, contactar o programador.", vbCritical, My.Settings.NomeSistema_MsgBox)
                 tb_JornadaNaoObrigatorio.Clear()
                 tb_JornadaNaoObrigatorio.Focus()
 
@@ -272,7 +272,7 @@ Erro3:
 
             ' 40 hours per week is the limit cited for mandatory internships.
             If CDbl(tb_JornadaObrigatorio.Text) > 40 Then
-                MsgBox("Não há previsão legal para jornada de estágio obrigatório superior a 40 horas semanais." & Chr(13) & Chr(10) & "Caso tenha havido alteração no Art. 10 da lei 11.788/08, contactar o programador.", vbCritical, My.Settings.NomeSistema_MsgBox)
+                MsgBox("Não há previsão legal para jornada de estágio obrigatório superior a 40 horas semanais." & vbCrLf & "Caso tenha havido alteração no Art. 10 da lei 11.788/08, contactar o programador.", vbCritical, My.Settings.NomeSistema_MsgBox)
                 tb_JornadaObrigatorio.Clear()
                 tb_JornadaObrigatorio.Focus()
 
@@ -311,7 +311,7 @@ Erro3:
         Exit Sub
 
 Erro3:
-        MsgBox("O valor informado não é um número válido." & Chr(13) & Chr(10) & "Inserir apenas caracteres numéricos neste campo", vbCritical, My.Settings.NomeSistema_MsgBox)
+        MsgBox("O valor informado não é um número válido." & vbCrLf & "Inserir apenas caracteres numéricos neste campo", vbCritical, My.Settings.NomeSistema_MsgBox)
         tb_aproveitamento.Clear()
         tb_aproveitamento.Focus()
     End Sub

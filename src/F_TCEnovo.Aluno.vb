@@ -275,11 +275,10 @@ Partial Public Class F_TCEnovo
             End If
 
             gb_Agente.Enabled = True
-            ' 7 and 6 are the No and Yes results. The OK button of the limit message matches
-            ' neither, so the result stays False.
-            If resposta = vbNo Or resposta = 7 Then
+            ' The OK button of the limit message is neither No nor Yes, so the result stays False.
+            If resposta = DialogResult.No Then
                 verificarTotalHorasDeEstagio = False
-            ElseIf resposta = 6 Then
+            ElseIf resposta = DialogResult.Yes Then
                 verificarTotalHorasDeEstagio = True
             End If
         End If

@@ -342,40 +342,39 @@ erro:
         CNPJconcedente = RetiraMascaraCNPJ(tb_CNPJ.Text)
 
         If rb_Obrigatorio.Checked = True Then
-            ' These Boolean variables take 1 as True and 0 as False.
-            Obrigatorio = 1
+            Obrigatorio = True
         Else
-            Obrigatorio = 0
+            Obrigatorio = False
         End If
 
         If cb_TCE.Checked = True Then
-            DocTCE = 1
+            DocTCE = True
         Else
-            DocTCE = 0
+            DocTCE = False
         End If
 
         If cb_PlanAtividades.Checked = True Then
-            DocAtividades = 1
+            DocAtividades = True
         Else
-            DocAtividades = 0
+            DocAtividades = False
         End If
 
         If cb_Aditivo.Checked = True Then
-            DocAditivo = 1
+            DocAditivo = True
         Else
-            DocAditivo = 0
+            DocAditivo = False
         End If
 
         If cb_Relatorio.Checked = True Then
-            DocRelatorio = 1
+            DocRelatorio = True
         Else
-            DocRelatorio = 0
+            DocRelatorio = False
         End If
 
         If cb_Aproveitamento.Checked = True Then
-            DocAproveitamento = 1
+            DocAproveitamento = True
         Else
-            DocAproveitamento = 0
+            DocAproveitamento = False
         End If
 
         If rb_Coordenador.Checked = True Then

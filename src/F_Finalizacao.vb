@@ -580,30 +580,30 @@ Public Class F_Finalizacao
                 Exit Sub
             End If
 
-            Dim arrMotivo As String
+            Dim motivo As String
 
             If rb_funcionario.Checked = True Then
-                arrMotivo = "empregado"
+                motivo = "empregado"
             ElseIf rb_servidor.Checked = True Then
-                arrMotivo = "servidor"
+                motivo = "servidor"
             ElseIf rb_empresario.Checked = True Then
-                arrMotivo = "empresario"
+                motivo = "empresario"
             End If
 
-            Dim arrEntrada, arrAceite As DateTime
+            Dim dtEntrega, dtAceite As DateTime
 
-            arrEntrada = dt_entrega.Value
+            dtEntrega = dt_entrega.Value
 
             If dt_aceite.Checked = False Then
-                arrAceite = "1900-01-01"
+                dtAceite = "1900-01-01"
             Else
-                arrAceite = dt_aceite.Value
+                dtAceite = dt_aceite.Value
             End If
 
 
             Dim strRetornoGD As String
 
-            strRetornoGD = GravarDispensa(idDispensa, tb_Matricula.Text, arrMotivo, arrEntrada, arrAceite, semestre)
+            strRetornoGD = GravarDispensa(idDispensa, tb_Matricula.Text, motivo, dtEntrega, dtAceite, semestre)
 
             If strRetornoGD = "gravado" Then
                 MsgBox("Dispensa cadastrada com sucesso!", vbInformation, My.Settings.NomeSistema_MsgBox)

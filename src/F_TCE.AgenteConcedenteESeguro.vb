@@ -171,9 +171,9 @@ Partial Public Class F_TCE
             Dim diaA As Integer = Format(Now, "dd")
             Dim mesA As Integer = Format(Now, "MM")
             Dim anoA As Integer = Format(Now, "yyyy")
-            Dim agenteVigente As String = Localizar_Generico_na_tabela("id", "apolices", "CNPJagenteInt", agenteInt, "AND (vigenciaATE >= '" & anoA & "-" & mesA & "-" & diaA & "' OR vigenciaATE IS NULL) ")
+            Dim apoliceVigente As String = Localizar_Generico_na_tabela("id", "apolices", "CNPJagenteInt", agenteInt, "AND (vigenciaATE >= '" & anoA & "-" & mesA & "-" & diaA & "' OR vigenciaATE IS NULL) ")
 
-            If agenteVigente <> "" Then
+            If apoliceVigente <> "" Then
                 Carregar_cbSeguradora(agenteInt, "agente int")
                 If cb_Companhia.Items.Count = 1 Then cb_Companhia.SelectedIndex = 0
             End If
@@ -275,9 +275,9 @@ Partial Public Class F_TCE
             Dim dtEnc As Date
 
             If rb_AgenteOutro.Checked And Localizar_Generico_na_tabela("CNPJ_CPF", "acordos", "CNPJ_CPF", cnpj, "AND formaAssinatura = 'agenteInt'") = cnpj Then
-                Dim acordoAdt As Integer = Localizar_Generico_na_tabela("ID", "acordos", "CNPJ_CPF", cnpj, "AND formaAssinatura = 'agenteInt'")
-                dtAss = Localizar_ID_na_tabela(acordoAdt, "dtAssinatura", "acordos")
-                dtEnc = Localizar_ID_na_tabela(acordoAdt, "dtEncerramento", "acordos")
+                Dim idAcordo As Integer = Localizar_Generico_na_tabela("ID", "acordos", "CNPJ_CPF", cnpj, "AND formaAssinatura = 'agenteInt'")
+                dtAss = Localizar_ID_na_tabela(idAcordo, "dtAssinatura", "acordos")
+                dtEnc = Localizar_ID_na_tabela(idAcordo, "dtEncerramento", "acordos")
                 lb_assinadoEm.Text = "Assinado em: " & Format(dtAss, "dd/MM/yyyy")
                 If dtEnc = "01/01/0001" Then
                     lb_vigenciaAte.Text = "Vigência até: "
@@ -293,9 +293,9 @@ Partial Public Class F_TCE
                 gb_Localizacao.Enabled = True
 
             ElseIf rb_AgenteIES.Checked And Localizar_Generico_na_tabela("CNPJ_CPF", "acordos", "CNPJ_CPF", cnpj, "AND formaAssinatura <> 'agenteInt'") = cnpj Then
-                Dim acordoAdt As Integer = Localizar_Generico_na_tabela("ID", "acordos", "CNPJ_CPF", cnpj, "AND formaAssinatura <> 'agenteInt'")
-                dtAss = Localizar_ID_na_tabela(acordoAdt, "dtAssinatura", "acordos")
-                dtEnc = Localizar_ID_na_tabela(acordoAdt, "dtEncerramento", "acordos")
+                Dim idAcordo As Integer = Localizar_Generico_na_tabela("ID", "acordos", "CNPJ_CPF", cnpj, "AND formaAssinatura <> 'agenteInt'")
+                dtAss = Localizar_ID_na_tabela(idAcordo, "dtAssinatura", "acordos")
+                dtEnc = Localizar_ID_na_tabela(idAcordo, "dtEncerramento", "acordos")
                 lb_assinadoEm.Text = "Assinado em: " & Format(dtAss, "dd/MM/yyyy")
                 If dtEnc = "01/01/0001" Then
                     lb_vigenciaAte.Text = "Vigência até: "

@@ -98,18 +98,18 @@ Partial Public Class F_TCEnovo
         ' When no internship type is checked, or the course or period is empty, nothing is checked
         ' and the function returns False.
         If rb_Obrigatorio.Checked = True And cb_Curso.Text <> "" And tb_Periodo.Text <> "" Then
-            Dim perfilDaConsulta As String = "perAutObrigatorio"
-            Dim campovalor As String = "obrigatório"
+            Dim colunaPeriodoMinimo As String = "perAutObrigatorio"
+            Dim tipoDeEstagio As String = "obrigatório"
 
-            Dim auxiliar As Integer
+            Dim periodoMinimo As Integer
 
-            auxiliar = Localizar_Generico_na_tabela(perfilDaConsulta, "cursos", "curso", cb_Curso.Text, "")
+            periodoMinimo = Localizar_Generico_na_tabela(colunaPeriodoMinimo, "cursos", "curso", cb_Curso.Text, "")
 
             ' With a String on one side and an Integer on the other, the period text is converted
             ' to a number, so 10 is greater than 9 and not less than it. Text that is not a number
             ' raises an error at this point.
-            If tb_Periodo.Text < auxiliar Then
-                MsgBox("Os alunos do curso de " & cb_Curso.Text & " somente são autorizados a realizar estágio " & campovalor & " a partir do " & auxiliar & "º período.", vbCritical, My.Settings.NomeSistema_MsgBox)
+            If tb_Periodo.Text < periodoMinimo Then
+                MsgBox("Os alunos do curso de " & cb_Curso.Text & " somente são autorizados a realizar estágio " & tipoDeEstagio & " a partir do " & periodoMinimo & "º período.", vbCritical, My.Settings.NomeSistema_MsgBox)
                 tb_Periodo.Clear()
                 tb_Periodo.Focus()
                 verificarEstagioObrigatorio = False
@@ -118,16 +118,16 @@ Partial Public Class F_TCEnovo
             End If
 
         ElseIf rb_NaoObrigatorio.Checked = True And cb_Curso.Text <> "" And tb_Periodo.Text <> "" Then
-            Dim perfilDaConsulta As String = "perAutNaoObrigatorio"
-            Dim campovalor As String = "não obrigatório"
+            Dim colunaPeriodoMinimo As String = "perAutNaoObrigatorio"
+            Dim tipoDeEstagio As String = "não obrigatório"
 
-            Dim auxiliar As Integer
+            Dim periodoMinimo As Integer
 
-            auxiliar = Localizar_Generico_na_tabela(perfilDaConsulta, "cursos", "curso", cb_Curso.Text, "")
+            periodoMinimo = Localizar_Generico_na_tabela(colunaPeriodoMinimo, "cursos", "curso", cb_Curso.Text, "")
 
 
-            If tb_Periodo.Text < auxiliar Then
-                MsgBox("Os alunos do curso de " & cb_Curso.Text & " somente são autorizados a realizar estágio " & campovalor & " a partir do " & auxiliar & "º período.", vbCritical, My.Settings.NomeSistema_MsgBox)
+            If tb_Periodo.Text < periodoMinimo Then
+                MsgBox("Os alunos do curso de " & cb_Curso.Text & " somente são autorizados a realizar estágio " & tipoDeEstagio & " a partir do " & periodoMinimo & "º período.", vbCritical, My.Settings.NomeSistema_MsgBox)
                 tb_Periodo.Clear()
                 tb_Periodo.Focus()
                 verificarEstagioObrigatorio = False

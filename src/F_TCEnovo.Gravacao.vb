@@ -537,12 +537,12 @@ erro:
                 Exit Sub
             End If
             tb_CNPJ.Text = ColocaMascaraCNPJ(cnpj)
-            Dim acordoAdt As Integer
+            Dim idAcordo As Integer
 
             If rb_AgenteOutro.Checked And Localizar_Generico_na_tabela("CNPJ_CPF", "acordos", "CNPJ_CPF", cnpj, "AND formaAssinatura = 'agenteInt'") = cnpj Then
-                acordoAdt = Localizar_Generico_na_tabela("ID", "acordos", "CNPJ_CPF", cnpj, "AND formaAssinatura = 'agenteInt'")
+                idAcordo = Localizar_Generico_na_tabela("ID", "acordos", "CNPJ_CPF", cnpj, "AND formaAssinatura = 'agenteInt'")
             ElseIf rb_AgenteIES.Checked And Localizar_Generico_na_tabela("CNPJ_CPF", "acordos", "CNPJ_CPF", cnpj, "AND formaAssinatura <> 'agenteInt'") = cnpj Then
-                acordoAdt = Localizar_Generico_na_tabela("ID", "acordos", "CNPJ_CPF", cnpj, "AND formaAssinatura <> 'agenteInt'")
+                idAcordo = Localizar_Generico_na_tabela("ID", "acordos", "CNPJ_CPF", cnpj, "AND formaAssinatura <> 'agenteInt'")
             Else
                 Dim txt As String
                 If rb_Obrigatorio.Checked Then
@@ -556,8 +556,8 @@ erro:
                 tb_CNPJ.SelectAll()
                 Exit Sub
             End If
-            Dim dtAss As Date = Localizar_ID_na_tabela(acordoAdt, "dtAssinatura", "acordos")
-            Dim dtEnc As Date = Localizar_ID_na_tabela(acordoAdt, "dtEncerramento", "acordos")
+            Dim dtAss As Date = Localizar_ID_na_tabela(idAcordo, "dtAssinatura", "acordos")
+            Dim dtEnc As Date = Localizar_ID_na_tabela(idAcordo, "dtEncerramento", "acordos")
             lb_assinadoEm.Text = "Assinado em: " & Format(dtAss, "dd/MM/yyyy")
             If dtEnc = "01/01/0001" Then
                 lb_vigenciaAte.Text = "Vigência até: "

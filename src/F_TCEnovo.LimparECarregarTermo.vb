@@ -509,7 +509,7 @@ Partial Public Class F_TCEnovo
             Dim dia As Integer
             Dim mes As Integer
             Dim ano As Integer
-            Dim query As String
+            Dim apoliceVigente As String
 
             cb_Companhia.Text = ""
             cb_Companhia.SelectedIndex = -1 'não é possível usar este method para combos edite!
@@ -524,8 +524,8 @@ Partial Public Class F_TCEnovo
             ' An agent's insurers are loaded only if it has a policy in force: vigenciaATE today
             ' or later, or NULL for no end. The parts are Integers, so leading zeros drop and day
             ' 5 is written as 5, not 05.
-            query = Localizar_Generico_na_tabela("id", "apolices", "CNPJagenteInt", agenteInt, "AND (vigenciaATE >= '" & ano & "-" & mes & "-" & dia & "' OR vigenciaATE IS NULL) ")
-            If query <> "" Then
+            apoliceVigente = Localizar_Generico_na_tabela("id", "apolices", "CNPJagenteInt", agenteInt, "AND (vigenciaATE >= '" & ano & "-" & mes & "-" & dia & "' OR vigenciaATE IS NULL) ")
+            If apoliceVigente <> "" Then
                 Carregar_cbSeguradora(agenteInt, "agente int")
                 If cb_Companhia.Items.Count = 1 Then cb_Companhia.SelectedIndex = 0
             End If
